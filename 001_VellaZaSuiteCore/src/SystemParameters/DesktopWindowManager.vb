@@ -148,13 +148,13 @@ Namespace SystemParameters
                 reg = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\DWM", RegistryKeyPermissionCheck.ReadSubTree, RegistryRights.QueryValues)
                 ' A missing value gives Nothing, which Convert.ToBoolean turns into False. Any
                 ' nonzero DWORD gives True.
-                _isCompositionEnabled = Convert.ToBoolean(reg.GetValue("Composition"))
-                _isAeroPeekEnabled = Convert.ToBoolean(reg.GetValue("EnableAeroPeek"))
-                _isWindowColorizationEnabled = Convert.ToBoolean(reg.GetValue("EnableWindowColorization"))
-                _isAlwaysHibernateThumbnailsEnabled = Convert.ToBoolean(reg.GetValue("AlwaysHibernateThumbnails"))
+                _isCompositionEnabled = System.Convert.ToBoolean(reg.GetValue("Composition"))
+                _isAeroPeekEnabled = System.Convert.ToBoolean(reg.GetValue("EnableAeroPeek"))
+                _isWindowColorizationEnabled = System.Convert.ToBoolean(reg.GetValue("EnableWindowColorization"))
+                _isAlwaysHibernateThumbnailsEnabled = System.Convert.ToBoolean(reg.GetValue("AlwaysHibernateThumbnails"))
                 ' Alpha is forced to 255, so any alpha in the stored value is dropped.
                 _colorizationColor = Color.FromArgb(255, ColorTranslator.FromHtml(CStr(reg.GetValue("ColorizationColor"))))
-                _colorizationColorBalance = Convert.ToInt32(reg.GetValue("ColorizationColorBalance"))
+                _colorizationColorBalance = System.Convert.ToInt32(reg.GetValue("ColorizationColorBalance"))
                 Dim opaqueBlend As Color = Color.FromArgb(217, 217, 217)
                 ' The balance is the accent's share in percent, and the rest comes from a fixed
                 ' light grey. With balance 60, the red channel 0 becomes 0 + (217 - 0) * 40 / 100
