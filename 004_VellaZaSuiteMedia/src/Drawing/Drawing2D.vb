@@ -477,7 +477,7 @@ Public Class Drawing2D
             ' pixels fall outside the bitmap.
             g.DrawImage(image, -1, -1, (area.Width + 1), (area.Height + 1))
         Else
-            g.DrawImage(image, (width - image.Width) \ 2, (height - image.Height) \ 2, image.Width, image.Height)
+            g.DrawImage(image, 0, 0, area.Width, area.Height)
         End If
 
         ' The extension becomes the enum name, so "a.jpeg" is saved as "a.jpg". The delete above
@@ -557,7 +557,7 @@ Public Class Drawing2D
                     If sourceImage.Width > width OrElse sourceImage.Height > height Then
                         gfx1.DrawImage(sourceImage, -1, -1, area.Width + 1, area.Height + 1)
                     Else
-                        gfx1.DrawImage(sourceImage, (width - sourceImage.Width) \ 2, (height - sourceImage.Height) \ 2, sourceImage.Width, sourceImage.Height)
+                        gfx1.DrawImage(sourceImage, 0, 0, area.Width, area.Height)
                     End If
 
                     Return destImage
