@@ -145,7 +145,7 @@ Namespace SystemParameters
             Try
                 ' Opened read-only. If the key is missing, OpenSubKey returns Nothing and the next
                 ' line throws, which the Catch records as a failed read.
-                reg = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\DWM", RegistryKeyPermissionCheck.ReadSubTree, RegistryRights.QueryValues)
+                reg = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\DWM", RegistryKeyPermissionCheck.ReadSubTree, RegistryRights.QueryValues)
                 ' A missing value gives Nothing, which Convert.ToBoolean turns into False. Any
                 ' nonzero DWORD gives True.
                 _isCompositionEnabled = System.Convert.ToBoolean(reg.GetValue("Composition"))

@@ -185,7 +185,7 @@ Class Feeds
             'The default sort order is to show new items at the bottom (End) of the list
             'If the new items are to be shown at the top (Beginning) of the list, then
             'the compareFeeds list will be reversed
-            If Startup.AppSettings.Feeds.NewestLocation = Types.SettingsClasses.FeedsSettings.NewestLocations.Beginning Then
+            If Startup.AppSettings.Feeds.NewestLocation = Types.SettingsClasses.FeedsSettings.NewestLocations.Top Then
                 compareFeeds.Reverse()
             End If
             For Each newItem As CompareFeedItem In compareFeeds

@@ -34,35 +34,35 @@ Namespace Common
         Friend Shared Sub Apply()
             SetWindowPosition(Startup.AppSettings.Gui.WindowPosition)
 
-            If Main.ShowInTaskbar <> Startup.AppSettings.Gui.ShowInTaskBar Then
-                Main.ShowInTaskbar = Startup.AppSettings.Gui.ShowInTaskBar
+            If Forms.Main.ShowInTaskbar <> Startup.AppSettings.Gui.ShowInTaskBar Then
+                Forms.Main.ShowInTaskbar = Startup.AppSettings.Gui.ShowInTaskBar
             End If
 
             ' When opacity is enabled, the current value is left untouched.
-            If Not Startup.AppSettings.Gui.EnableOpacity AndAlso Main.Opacity <> 1.0 Then
-                Main.Opacity = 1.0
+            If Not Startup.AppSettings.Gui.EnableOpacity AndAlso Forms.Main.Opacity <> 1.0 Then
+                Forms.Main.Opacity = 1.0
             End If
 
-            Main.colItem.Width = Startup.AppSettings.Gui.ColumnWidth
-            Main.ctxForm_WindowPosition_PreventDragging.Checked = Startup.AppSettings.Gui.PreventDragging
-            Main.ctxFeedItems_ViewUsingAlternateMethod.Text = String.Format("View Using {0} Viewer...", If(Startup.AppSettings.Gui.UseBuiltInViewer, "External", "Internal"))
-            Main.tmrRefreshFeed.Enabled = Startup.AppSettings.Feeds.AutomaticallyRefresh
+            Forms.Main.colItem.Width = Startup.AppSettings.Gui.ColumnWidth
+            Forms.Main.ctxForm_WindowPosition_PreventDragging.Checked = Startup.AppSettings.Gui.PreventDragging
+            Forms.Main.ctxFeedItems_ViewUsingAlternateMethod.Text = String.Format("View Using {0} Viewer...", If(Startup.AppSettings.Gui.UseBuiltInViewer, "External", "Internal"))
+            Forms.Main.tmrRefreshFeed.Enabled = Startup.AppSettings.Feeds.AutomaticallyRefresh
             ' RefreshRate is in minutes and Timer.Interval takes milliseconds, so 15 becomes
             ' 900,000. Timer.Interval rejects values below 1, so the rate must be at least 1.
-            Main.tmrRefreshFeed.Interval = Startup.AppSettings.Feeds.RefreshRate * 60 * 1000
-            Main.labBBCLogo.Visible = Not Startup.AppSettings.Gui.DisableBBCSiteLink
+            Forms.Main.tmrRefreshFeed.Interval = Startup.AppSettings.Feeds.RefreshRate * 60 * 1000
+            Forms.Main.labBBCLogo.Visible = Not Startup.AppSettings.Gui.DisableBBCSiteLink
 
             ' The watermark appears only while the list keeps the system window colour. Any custom
             ' colour removes it.
             If Startup.AppSettings.Colours.ListBackColour <> System.Drawing.SystemColors.Window Then
-                Main.lvwItems.BackgroundImage = Nothing
+                Forms.Main.lvwItems.BackgroundImage = Nothing
             Else
-                Main.lvwItems.BackgroundImage = My.Resources.ListviewWatermark
+                Forms.Main.lvwItems.BackgroundImage = My.Resources.ListviewWatermark
             End If
 
-            Main.graBkg.GradientDirection = Startup.AppSettings.Colours.WindowGradientDirection
-            Main.lvwItems.BackColor = Startup.AppSettings.Colours.ListBackColour
-            Main.lvwItems.ForeColor = Startup.AppSettings.Colours.ListUnreadArticleColour
+            Forms.Main.graBkg.GradientDirection = Startup.AppSettings.Colours.WindowGradientDirection
+            Forms.Main.lvwItems.BackColor = Startup.AppSettings.Colours.ListBackColour
+            Forms.Main.lvwItems.ForeColor = Startup.AppSettings.Colours.ListUnreadArticleColour
             LoadWindowHeader(False)
         End Sub
 
@@ -71,45 +71,45 @@ Namespace Common
         ''' the three cases leaves none checked and the window unchanged.
         ''' </summary>
         Friend Shared Sub SetWindowPosition(ByVal position As Types.SettingsClasses.GuiSettings.WindowPositions)
-            Main.ctxForm_WindowPosition_AlwaysOnTop.Checked = False
-            Main.ctxForm_WindowPosition_FreeFloating.Checked = False
-            Main.ctxForm_WindowPosition_PinToDesktop.Checked = False
+            Forms.Main.ctxForm_WindowPosition_AlwaysOnTop.Checked = False
+            Forms.Main.ctxForm_WindowPosition_FreeFloating.Checked = False
+            Forms.Main.ctxForm_WindowPosition_PinToDesktop.Checked = False
             Startup.AppSettings.Gui.WindowPosition = position
 
             Select Case position
                 Case Types.SettingsClasses.GuiSettings.WindowPositions.AlwaysOnTop
-                    Main.ctxForm_WindowPosition_AlwaysOnTop.Checked = True
-                    Main.UnpinFromDesktop()
-                    Main.BringToFront()
-                    Main.TopMost = True
+                    Forms.Main.ctxForm_WindowPosition_AlwaysOnTop.Checked = True
+                    Forms.Main.UnpinFromDesktop()
+                    Forms.Main.BringToFront()
+                    Forms.Main.TopMost = True
                 Case Types.SettingsClasses.GuiSettings.WindowPositions.FreeFloating
-                    Main.UnpinFromDesktop()
-                    Main.TopMost = False
-                    Main.BringToFront()
-                    Main.ctxForm_WindowPosition_FreeFloating.Checked = True
+                    Forms.Main.UnpinFromDesktop()
+                    Forms.Main.TopMost = False
+                    Forms.Main.BringToFront()
+                    Forms.Main.ctxForm_WindowPosition_FreeFloating.Checked = True
                 Case Types.SettingsClasses.GuiSettings.WindowPositions.PinToDesktop
-                    Main.ctxForm_WindowPosition_PinToDesktop.Checked = True
-                    Main.TopMost = False
-                    Main.PinToDesktop()
-                    If Main.ShowInTaskbar Then
-                        Main.ShowInTaskbar = True
+                    Forms.Main.ctxForm_WindowPosition_PinToDesktop.Checked = True
+                    Forms.Main.TopMost = False
+                    Forms.Main.PinToDesktop()
+                    If Forms.Main.ShowInTaskbar Then
+                        Forms.Main.ShowInTaskbar = True
                     End If
             End Select
         End Sub
 
         Friend Shared Sub SetWindowHeader()
             ' The header is toggled only when its visibility disagrees with HideWindowHeader.
-            If Startup.AppSettings.Gui.HideWindowHeader <> Not Main.panelTop.Visible Then
-                ToggleWindowHeader()
+            If Startup.AppSettings.Gui.HideWindowHeader <> Not Forms.Main.panelTop.Visible Then
+                Forms.ToggleWindowHeader()
             End If
 
             ' With the header hidden, both gradient ends use the list colour.
-            If Main.panelTop.Visible Then
-                Main.graBkg.StartColor = Startup.AppSettings.Colours.WindowLeftGradient
-                Main.graBkg.EndColor = Startup.AppSettings.Colours.WindowRightGradient
+            If Forms.Main.panelTop.Visible Then
+                Forms.Main.graBkg.StartColor = Startup.AppSettings.Colours.WindowLeftGradient
+                Forms.Main.graBkg.EndColor = Startup.AppSettings.Colours.WindowRightGradient
             Else
-                Main.graBkg.StartColor = Startup.AppSettings.Colours.ListBackColour
-                Main.graBkg.EndColor = Startup.AppSettings.Colours.ListBackColour
+                Forms.Main.graBkg.StartColor = Startup.AppSettings.Colours.ListBackColour
+                Forms.Main.graBkg.EndColor = Startup.AppSettings.Colours.ListBackColour
             End If
         End Sub
 
@@ -121,40 +121,40 @@ Namespace Common
             If Startup.AppSettings.Colours.WindowHeader.IsNotEmpty AndAlso Startup.AppSettings.Colours.WindowHeader.ExistsOnDisk Then
                 If preview Then
                     Try
-                        Main.panelTop.BackgroundImage = Utility.Drawing.LoadImage(Startup.AppSettings.Colours.WindowHeader)
+                        Forms.Main.panelTop.BackgroundImage = Utility.Drawing.LoadImage(Startup.AppSettings.Colours.WindowHeader)
                     Catch ex As Exception
                     End Try
 
-                    Dim objImage As Image = Main.panelTop.BackgroundImage
+                    Dim objImage As Image = Forms.Main.panelTop.BackgroundImage
                 Else
                     Try
-                        Main.panelTop.BackgroundImage = Utility.Drawing.LoadImage(Startup.AppSettings.Colours.WindowHeader)
+                        Forms.Main.panelTop.BackgroundImage = Utility.Drawing.LoadImage(Startup.AppSettings.Colours.WindowHeader)
                     Catch ex As Exception
                     End Try
 
-                    Dim objImage As Image = Main.panelTop.BackgroundImage
+                    Dim objImage As Image = Forms.Main.panelTop.BackgroundImage
                 End If
             End If
 
-            If Not preview AndAlso Main.panelTop.BackgroundImage IsNot Nothing Then
-                Dim comboBackgroundColour As Color = Main.cboFeeds.BackColor
-                Dim comboForegroundColour As Color = Main.cboFeeds.ForeColor
+            If Not preview AndAlso Forms.Main.panelTop.BackgroundImage IsNot Nothing Then
+                Dim comboBackgroundColour As Color = Forms.Main.cboFeeds.BackColor
+                Dim comboForegroundColour As Color = Forms.Main.cboFeeds.ForeColor
 
                 Try
                     ' The combo colours are sampled from pixels (50,50) and (51,50) of the header
                     ' image. If the image is not a Bitmap, the cast fails and is caught, so the
                     ' current combo colours are kept.
-                    If Main.panelTop.BackgroundImage.Width >= 51 AndAlso _
-                       Main.panelTop.BackgroundImage.Height >= 50 Then
-                        comboBackgroundColour = DirectCast(Main.panelTop.BackgroundImage, Bitmap).GetPixel(50, 50)
-                        comboForegroundColour = DirectCast(Main.panelTop.BackgroundImage, Bitmap).GetPixel(51, 50)
+                    If Forms.Main.panelTop.BackgroundImage.Width >= 51 AndAlso _
+                       Forms.Main.panelTop.BackgroundImage.Height >= 50 Then
+                        comboBackgroundColour = DirectCast(Forms.Main.panelTop.BackgroundImage, Bitmap).GetPixel(50, 50)
+                        comboForegroundColour = DirectCast(Forms.Main.panelTop.BackgroundImage, Bitmap).GetPixel(51, 50)
                     End If
                 Catch ex As Exception
                 End Try
 
                 ' An empty sampled colour falls back to the system defaults.
-                Main.cboFeeds.BackColor = If(comboBackgroundColour.IsNotEmpty, comboBackgroundColour, System.Drawing.SystemColors.Window)
-                Main.cboFeeds.ForeColor = If(comboForegroundColour.IsNotEmpty, comboForegroundColour, System.Drawing.SystemColors.WindowText)
+                Forms.Main.cboFeeds.BackColor = If(comboBackgroundColour.IsNotEmpty, comboBackgroundColour, System.Drawing.SystemColors.Window)
+                Forms.Main.cboFeeds.ForeColor = If(comboForegroundColour.IsNotEmpty, comboForegroundColour, System.Drawing.SystemColors.WindowText)
             End If
         End Sub
 #End Region

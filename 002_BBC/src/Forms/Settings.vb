@@ -227,6 +227,8 @@ Partial Class Settings
         ' Feeds settings
         Startup.AppSettings.Feeds.ReadFeed = CType(cboFeeds_ReadFeed.SelectedIndex, FeedsSettings.ReadFeedFlags)
         Startup.AppSettings.Feeds.NewestLocation = CType(cboFeeds_NewestLocation.SelectedIndex, FeedsSettings.NewestLocations)
+        Startup.AppSettings.Feeds.RefreshRate = numFeeds_RefreshRate.Value
+        Startup.AppSettings.Feeds.AutomaticallyRefresh = chkFeeds_RefreshRate.Checked
 
         ' Filter settings
         Startup.AppSettings.Filters.Exclude = txtFilters_Exclude.Text
@@ -297,7 +299,7 @@ Partial Class Settings
         Try
             ' Nothing is copied, and no message is shown, when there is no image.
             If picColours_WindowHeader.Image IsNot Nothing Then
-                Clipboard.SetImage(picColours_WindowHeader.Image)
+                Windows.Forms.Clipboard.SetImage(picColours_WindowHeader.Image)
                 MessageBox.Show("The displayed image has been copied to the clipboard.", "Epic Lulz", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
 

@@ -52,7 +52,7 @@ Partial Public Class Main
         End Set
     End Property
 
-    Private Sub Main_Load(sender As Object, e As EventArgs)
+    Private Sub Main_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.Icon = My.Resources.appLogo32.GetAsIcon
         Dim CpuString As String = "CPU: Any"
         CpuString = "CPU: x86"
@@ -119,7 +119,7 @@ Partial Public Class Main
         userFired = True
     End Sub
 
-    Private Sub Main_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub Main_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Both timers are stopped first so neither can fire while the form is closing.
         Me.tmrCheckForUpdate.Enabled = False 'Disable update timer (if enabled)
         Me.tmrRegisteredPluginVersionCheck.Enabled = False

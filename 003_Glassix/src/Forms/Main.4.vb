@@ -6,7 +6,7 @@ Imports VellaZa.Suite.Controls.Forms.Controls.PopupContainers
 Imports VellaZa.Suite.Core.Utility
 Imports VellaZa.Suite.FileSystem
 Imports VellaZa.Suite.Metro.Forms.Controls.WindowButtons
-Imports Startup
+Imports Glassix.Startup
 Imports Glassix.Common
 Imports Glassix.Project
 Imports Glassix.Types.Layers
@@ -612,7 +612,7 @@ Partial Public Class Main
                 End Try
             End If
             'Actual highlight
-            Gui.SetHighlightsWithinControls()
+            Common.Gui.SetHighlightsWithinControls()
         End If
     End Sub
 

@@ -18,6 +18,7 @@ Imports Glassix.Common
 Imports Glassix.Types
 Imports VellaZa.Suite.Controls.ExtensionMethods
 Imports VellaZa.Suite.Controls.ExtensionMethods.ListViewItemExtensions
+Imports Convert = System.Convert
 
 Namespace Forms
 

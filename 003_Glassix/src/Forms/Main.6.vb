@@ -7,6 +7,7 @@ Imports Glassix.Forms.Preview
 Imports Glassix.Plugin
 Imports Glassix.Project
 Imports Glassix.Types
+Imports Glassix.Startup
 Namespace Forms
 Partial Public Class Main
     Inherits VellaZa.Suite.Metro.Forms.MetroForm
@@ -131,7 +132,7 @@ Partial Public Class Main
 
 #Region " Menu "
 
-    Friend Sub ctxMenu_LoadProject_Click(sender As Object, e As EventArgs)
+    Friend Sub ctxMenu_LoadProject_Click(sender As Object, e As EventArgs) Handles ctxMenu_LoadProject.Click
         dlgOpen.Title = "Load Glassix Project..."
         dlgOpen.Filter = "Glassix Projects (*.gdp)|*.gdp|All Files (*.*)|*.*"
         If dlgOpen.ShowDialog(Me) = DialogResult.OK Then
@@ -146,7 +147,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    Friend Sub ctxMenu_SaveProject_Click(sender As Object, e As EventArgs)
+    Friend Sub ctxMenu_SaveProject_Click(sender As Object, e As EventArgs) Handles ctxMenu_SaveProject.Click
         ' An empty file name means the project has no file yet, so the Save As path asks for one.
         If Project.Document.Active.Metadata.FileName.IsNotEmpty Then
             Project.Document.Active.Save()
@@ -155,7 +156,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    Friend Sub ctxMenu_SaveProjectAs_Click(sender As Object, e As EventArgs)
+    Friend Sub ctxMenu_SaveProjectAs_Click(sender As Object, e As EventArgs) Handles ctxMenu_SaveProjectAs.Click
         dlgSave.Title = "Save Glassix Project..."
         dlgSave.Filter = "Glassix Projects (*.gdp)|*.gdp"
         If dlgSave.ShowDialog(Me) = DialogResult.OK Then

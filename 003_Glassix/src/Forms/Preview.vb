@@ -1,6 +1,7 @@
 Imports VellaZa.Suite.Core.AppFramework.Settings
 Imports VellaZa.Suite.Core.ExtensionMethodsStringEmpty
 Imports VellaZa.Suite.Metro.Forms.Controls.WindowButtons
+Imports Glassix.Startup
 Namespace Forms
 Partial Friend Class Preview
     Inherits VellaZa.Suite.Metro.Forms.MetroForm
@@ -65,11 +66,11 @@ Partial Friend Class Preview
 
     End Sub
 
-    Friend Sub ctxSave_ToFile_Click(sender As Object, e As EventArgs)
+    Friend Sub ctxSave_ToFile_Click(sender As Object, e As EventArgs) Handles ctxSave_ToFile.Click
         SaveToFile()
     End Sub
 
-    Friend Sub ctxSave_ToClipboard_Click(sender As Object, e As EventArgs)
+    Friend Sub ctxSave_ToClipboard_Click(sender As Object, e As EventArgs) Handles ctxSave_ToClipboard.Click
         SaveToClipboard()
     End Sub
 

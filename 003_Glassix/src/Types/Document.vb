@@ -172,6 +172,7 @@ Namespace Types
 
 			document._isLoading = True
 			document.Metadata.FileName = fileName
+			document.ImageData.ChangeDimensions(document.Metadata.Size.Width, document.Metadata.Size.Height)
 			SetupProperties(document)
 			document._isLoading = False
 
@@ -227,15 +228,15 @@ Namespace Types
 
 					Dim drawData As New DrawData(bitmap, gfx, ImageData.DisplayRectangle)
 
-					' For global layers the Graphics targets the shared bitmap, so this clear acts
-					' on that bitmap.
-					If layer.DrawMode = BaseLayer.DrawModes.Global Then
+					' For local layers the Graphics targets the layer's own bitmap, so this clear
+					' removes its previous drawing.
+					If layer.DrawMode = BaseLayer.DrawModes.Local Then
 						gfx.Clear(Color.Transparent)
 					End If
 					layer.Draw(drawData)
 				End Using
 
-				If layer.DrawMode = BaseLayer.DrawModes.Global Then
+				If layer.DrawMode = BaseLayer.DrawModes.Local Then
 					' Composites the layer bitmap over the shared bitmap, stretched to its full
 					' width and height.
 					Using gfx As Graphics = Graphics.FromImage(ImageData.Bitmap)
@@ -298,9 +299,9 @@ Namespace Types
 				If TypeOf layer Is BackgroundScanlineLayer Then
 					Dim settings = DirectCast(layer.Settings, BackgroundScanlineLayer.ScanlineLayerSettings)
 
-					' In the Free edition the scanline layer is forced visible and fully opaque on
+					' In the Demo edition the scanline layer is forced visible and fully opaque on
 					' every create and load, whatever the file says.
-					If Common.Features.Edition = Enums.Editions.Free Then
+					If Common.Features.Edition = Common.Features.Editions.Demo Then
 						settings.IsVisible = True
 						settings.Opacity = 1
 					End If

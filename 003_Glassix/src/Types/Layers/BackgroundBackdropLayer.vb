@@ -107,7 +107,7 @@ Namespace Types.Layers
             End Select
 
             ' The watermark is drawn after the gradient so it stays on top.
-            If Common.Features.Edition = Common.Editions.Free Then
+            If Common.Features.Edition = Common.Features.Editions.Demo Then
                 e.Graphics.DrawImage(watermarkImage, watermarkOffset, watermarkOffset, watermarkImage.Width, watermarkImage.Height)
             End If
 
@@ -225,7 +225,7 @@ Namespace Types.Layers
 
                 _advancedGradients = New List(Of GradientEntry)
 
-                If Not Parent.Parent Is Nothing Then
+                If Not Parent?.Parent Is Nothing Then
                     RecreateLinearGradientBrush()
                 End If
             End Sub

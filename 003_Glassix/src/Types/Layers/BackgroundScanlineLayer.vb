@@ -1,7 +1,7 @@
 Imports System.Drawing.Drawing2D
 Imports System.Drawing.Imaging
 Imports System.Xml.Serialization
-Imports VellaZa.Suite.Controls.ExtensionMethodsStringEmpty
+Imports VellaZa.Suite.Core.ExtensionMethodsStringEmpty
 Imports Newtonsoft.Json
 
 Namespace Types.Layers
@@ -58,7 +58,7 @@ Namespace Types.Layers
 
             ' If no scanline has this group name, ActiveScanline keeps its current value, and
             ' while that is Nothing Draw paints nothing.
-            Dim _scanline As Scanline = Project.Scanlines.GetScanlineByGroupName("Shadow Mask_Light")
+            Dim _scanline As Scanline = Project.Scanlines.GetScanlineByGroupName("Shadow Mask:Light")
             If _scanline IsNot Nothing Then
                 ScanlineSettings.ActiveScanline = _scanline
             End If

@@ -50,15 +50,15 @@ Namespace Types.Layers
                     ' Subtracting 1 keeps a 1-pixel pen inside the display rectangle.
                     e.Graphics.DrawRectangle(DirectCast(_settings, ForegroundBorderLayerSettings).BorderPen1, e.DisplayRectangle.Left, e.DisplayRectangle.Top, e.DisplayRectangle.Width - 1, e.DisplayRectangle.Height - 1)
 
-                Case BorderFlags.SingleRaised
-                    ' The raised, sunken and double-raised styles are drawn with ControlPaint
+                Case BorderFlags.SingleDotted
+                    ' The dotted, dash and 3D styles are drawn with ControlPaint
                     ' using the Dotted, Dashed and Inset styles respectively, in BorderColor1.
                     ControlPaint.DrawBorder(e.Graphics, e.DisplayRectangle, DirectCast(_settings, ForegroundBorderLayerSettings).BorderColor1, ButtonBorderStyle.Dotted)
 
-                Case BorderFlags.SingleSunken
+                Case BorderFlags.SingleDash
                     ControlPaint.DrawBorder(e.Graphics, e.DisplayRectangle, DirectCast(_settings, ForegroundBorderLayerSettings).BorderColor1, ButtonBorderStyle.Dashed)
 
-                Case BorderFlags.DoubleRaised
+                Case BorderFlags.Single3D
                     ControlPaint.DrawBorder(e.Graphics, e.DisplayRectangle, DirectCast(_settings, ForegroundBorderLayerSettings).BorderColor1, ButtonBorderStyle.Inset)
 
                 Case BorderFlags.DoubleSolid

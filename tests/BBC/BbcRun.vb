@@ -1,0 +1,223 @@
+Imports System.Net
+Imports System.Reflection
+Imports System.ServiceModel.Syndication
+Imports VellaZa.Suite.Core.AppFramework
+Imports BbcCommon = BBC.Common
+Imports BbcForms = BBC.Forms
+Imports BbcSettings = BBC.Types.Settings
+
+Namespace BBC
+
+    ''' <summary>
+    ''' Starts the program the way Startup.Main does (App, browser list, settings, locations, About
+    ''' data, main form registered and shown) with its application data in a temporary folder, and
+    ''' answers the modal windows a test expects. Feeds and the update answer are served by the web
+    ''' stand-in from a temporary folder, as the program's proxy.
+    ''' </summary>
+    Friend NotInheritable Class BbcRun
+        Implements IDisposable
+
+        Friend Const LatestUrl As String = "http://feeds.bbci.co.uk/news/rss.xml"
+        Friend Const WorldUrl As String = "http://feeds.bbci.co.uk/news/world/rss.xml"
+        Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Static Or BindingFlags.Instance
+
+        Private Shared ReadOnly _www As String = NewFolder()
+        Private Shared _server As WebStandIn.Server
+
+        Friend ReadOnly App As App
+        Friend ReadOnly Main As BbcForms.Main
+        Friend ReadOnly DataFolder As String
+        ''' <summary>The text of every message box answered, in order.</summary>
+        Friend ReadOnly Messages As New List(Of String)
+        Private ReadOnly _expected As New List(Of Tuple(Of String, Action(Of Form)))
+        Private ReadOnly _timer As New Timer With {.Interval = 50}
+
+        Shared Sub New()
+            ' Mono keeps the registry under HOME/.mono/registry: the Run entry goes to a temporary home.
+            Environment.SetEnvironmentVariable("HOME", NewFolder())
+            _server = New WebStandIn.Server(_www)
+            _server.Start(0)
+            WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & _server.Port & "/")
+        End Sub
+
+        Private Sub New(ByVal configure As Action(Of BbcSettings), ByVal args As String(), ByVal expect As Action(Of BbcRun))
+            For Each folder In IO.Directory.GetDirectories(_www)
+                IO.Directory.Delete(folder, True)
+            Next
+            Serve(LatestUrl, Rss("Middle story|2", "Newest story|1", "Oldest story|3"))
+            DataFolder = NewFolder()
+            Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", DataFolder)
+            AddHandler _timer.Tick, AddressOf Answer
+            _timer.Start()
+
+            App = New App("Desktop BBC News", "GARVIRIO_DESKTOPBBCNEWS", args, Nothing, Nothing, Nothing, Nothing, Nothing)
+            SetShared("_app", App)
+            BbcCommon.Settings.InitialiseBrowsers()
+            SetShared("_appSettings", App.Initialize(Of BbcSettings)())
+            CallShared("Setup_Locations")
+            CallShared("Setup_About")
+            Settings.Notifications.ShownFirstTimeDownloadFeed = True
+            If configure IsNot Nothing Then configure(Settings)
+
+            BbcCommon.Forms._main = New BbcForms.Main()
+            Main = BbcCommon.Forms.Main
+            If expect IsNot Nothing Then expect(Me)
+            App.Forms.Register(Main, VellaZa.Suite.Core.AppFramework.Settings.AppForms.RegisterFormOptions.CloseAfterAll)
+            Main.Show()
+            Pump()
+        End Sub
+
+        ''' <summary>
+        ''' Starts the program with the first-run question already answered Yes in the settings;
+        ''' configure may change the loaded settings before the main window is made, and expect
+        ''' may set up answers before it is shown.
+        ''' </summary>
+        Friend Shared Function Start(Optional ByVal configure As Action(Of BbcSettings) = Nothing, Optional ByVal args As String() = Nothing, Optional ByVal expect As Action(Of BbcRun) = Nothing) As BbcRun
+            Return New BbcRun(configure, If(args, {"-nopique"}), expect)
+        End Function
+
+        Friend ReadOnly Property Settings As BbcSettings
+            Get
+                Return Global.BBC.Startup.AppSettings
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReadCacheFile As String
+            Get
+                Return App.Locations.File.Custom("AppData-ReadFeeds")
+            End Get
+        End Property
+
+        Friend Function Titles() As String()
+            Return Main.lvwItems.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
+        End Function
+
+        Friend Function Row(ByVal title As String) As ListViewItem
+            Return Main.lvwItems.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = title)
+        End Function
+
+        ''' <summary>Selects the row and activates it, as a double-click or Enter does.</summary>
+        Friend Sub Open(ByVal title As String)
+            Row(title).Selected = True
+            Raise(Main.lvwItems, "OnItemActivate", EventArgs.Empty)
+        End Sub
+
+        Friend Sub Press(ByVal key As Keys)
+            Raise(Main, "OnKeyDown", New KeyEventArgs(key))
+            Pump()
+        End Sub
+
+        ''' <summary>
+        ''' Once a window captioned caption opens (a message box or a dialog), action gets it.
+        ''' </summary>
+        Friend Sub Expect(ByVal caption As String, ByVal action As Action(Of Form))
+            _expected.Add(Tuple.Create(caption, action))
+        End Sub
+
+        ''' <summary>Presses the message box button with that text.</summary>
+        Friend Shared Sub Click(ByVal box As Form, ByVal text As String)
+            box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = text).PerformClick()
+        End Sub
+
+        Friend Shared Sub ClickLink(ByVal link As LinkLabel)
+            Raise(link, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(link.Links(0)))
+        End Sub
+
+        Friend Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal args As EventArgs)
+            target.GetType().GetMethods(Flags).First(Function(m) m.Name = method AndAlso m.GetParameters().Length = 1).Invoke(target, {args})
+        End Sub
+
+        Friend Shared Sub Pump()
+            For i = 1 To 5
+                Application.DoEvents()
+                Threading.Thread.Sleep(10)
+            Next
+        End Sub
+
+        ''' <summary>Waits, pumping messages, until the condition holds (at most 10 seconds).</summary>
+        Friend Shared Function WaitFor(ByVal condition As Func(Of Boolean)) As Boolean
+            Dim until = Date.Now.AddSeconds(10)
+            Do Until condition() OrElse Date.Now > until
+                Pump()
+            Loop
+            Return condition()
+        End Function
+
+        ''' <summary>An RSS 2.0 feed; each item is "title|hours before noon on 15 Dec 2026".</summary>
+        Friend Shared Function Rss(ParamArray items As String()) As String
+            Dim feed As New SyndicationFeed("BBC News", "", New Uri("http://www.bbc.co.uk/news/"))
+            feed.Items = items.Select(Function(spec)
+                                          Dim parts = spec.Split("|"c)
+                                          Dim item As New SyndicationItem(parts(0), "About " & parts(0), New Uri(Link(parts(0))))
+                                          item.PublishDate = New DateTimeOffset(2026, 12, 15, 12, 0, 0, TimeSpan.Zero).AddHours(-CInt(parts(1)))
+                                          Return item
+                                      End Function).ToList()
+            Dim text As New IO.StringWriter()
+            Using writer = Xml.XmlWriter.Create(text)
+                feed.SaveAsRss20(writer)
+            End Using
+            Return text.ToString()
+        End Function
+
+        Friend Shared Function Link(ByVal title As String) As String
+            Return "http://www.bbc.co.uk/news/" & Uri.EscapeDataString(title.ToLowerInvariant().Replace(" ", "-"))
+        End Function
+
+        Friend Shared Function NewFolder() As String
+            Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "bbc-tests", Guid.NewGuid().ToString("N"))
+            IO.Directory.CreateDirectory(folder)
+            Return folder
+        End Function
+
+        Friend Shared Sub SetShared(ByVal name As String, ByVal value As Object)
+            GetType(Global.BBC.Startup).GetField(name, Flags).SetValue(Nothing, value)
+        End Sub
+
+        Private Shared Sub CallShared(ByVal name As String)
+            GetType(Global.BBC.Startup).GetMethod(name, Flags).Invoke(Nothing, Nothing)
+        End Sub
+
+        ''' <summary>
+        ''' Hands each expected window to its action; a message box nobody expected is recorded and
+        ''' closed with its first button, so that a test fails instead of hanging.
+        ''' </summary>
+        Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
+            For Each form In Application.OpenForms.Cast(Of Form).ToArray()
+                If Not form.Visible OrElse form Is Main Then Continue For
+                Dim text = TryCast(form.GetType().GetField("msgbox_text", Flags)?.GetValue(form), String)
+                Dim expected = _expected.FirstOrDefault(Function(x) x.Item1 = form.Text)
+                If expected IsNot Nothing Then
+                    _expected.Remove(expected)
+                    If text IsNot Nothing Then Messages.Add(text)
+                    expected.Item2.Invoke(form)
+                ElseIf text IsNot Nothing Then
+                    Messages.Add("UNEXPECTED " & form.Text & ": " & text)
+                    form.Controls.OfType(Of Button)().First().PerformClick()
+                End If
+            Next
+        End Sub
+
+        ''' <summary>Closes the windows as the user does and ends as Startup.Main does.</summary>
+        Public Sub Dispose() Implements IDisposable.Dispose
+            For Each form In Application.OpenForms.Cast(Of Form).Where(Function(f) f IsNot Main).ToArray()
+                form.Close()
+            Next
+            Main.Close()
+            Pump()
+            _timer.Stop()
+            RemoveHandler _timer.Tick, AddressOf Answer
+            App.Dispose()
+            Assert.DoesNotContain(Messages, Function(m) m.StartsWith("UNEXPECTED"))
+        End Sub
+
+        ''' <summary>Has the web stand-in answer the address with the text.</summary>
+        Friend Shared Sub Serve(ByVal url As String, ByVal text As String)
+            Dim address As New Uri(url)
+            Dim file = IO.Path.Combine(_www, address.Host & address.AbsolutePath & address.Query)
+            IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(file))
+            IO.File.WriteAllText(file, text)
+        End Sub
+
+    End Class
+
+End Namespace
