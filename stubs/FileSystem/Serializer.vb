@@ -17,8 +17,7 @@ Namespace VellaZa.Suite.FileSystem.IO
             Private Shared Function CreateSettings(ByVal options As SerializerOptions) As JsonSerializerSettings
                 Return New JsonSerializerSettings With {
                     .TypeNameHandling = TypeNameHandling.Auto,
-                    .Formatting = If(options = SerializerOptions.Indented, Formatting.Indented, Formatting.None),
-                    .ObjectCreationHandling = ObjectCreationHandling.Replace}
+                    .Formatting = If(options = SerializerOptions.Indented, Formatting.Indented, Formatting.None)}
             End Function
 
             ''' <summary>
