@@ -1,6 +1,6 @@
 ' Stand-in for the maker's VellaZa.Suite.Controls library (not in this repository): GradientPanel, a
-' panel that paints a linear gradient (StartColor, MiddleColor where set, EndColor), its borders, an
-' image, a watermark and a title.
+' panel that paints a linear gradient (StartColor to EndColor, or through MiddleColor with the Vertical
+' PanelStyle), its borders, an image, a watermark and a title.
 Imports System.Drawing
 Imports System.Drawing.Drawing2D
 Imports System.Windows.Forms
@@ -35,9 +35,12 @@ Namespace VellaZa.Suite.Controls
             MiddleRight
         End Enum
 
-        ''' <summary>The gradient's direction, as an alternative to GradientDirection.</summary>
+        ''' <summary>
+        ''' None: StartColor to EndColor in GradientDirection. Vertical: StartColor, MiddleColor (across the
+        ''' middle band) and EndColor from top to bottom.
+        ''' </summary>
         Public Enum GradientStyle
-            Horizontal
+            None
             Vertical
         End Enum
 
@@ -57,6 +60,7 @@ Namespace VellaZa.Suite.Controls
         Private _titleColor As Color = SystemColors.ControlText
         Private _titleFont As Font = New Font("Arial", 12.0F, FontStyle.Bold)
         Private _highlightBottom As Integer
+        Private _panelStyle As GradientStyle = GradientStyle.None
 
         Public Sub New()
             MyBase.New()
@@ -75,7 +79,7 @@ Namespace VellaZa.Suite.Controls
             End Set
         End Property
 
-        ''' <summary>The colour half way along the gradient; Color.Empty for a two-colour gradient.</summary>
+        ''' <summary>The colour across the middle of a Vertical PanelStyle gradient.</summary>
         Public Property MiddleColor As Color
             Get
                 Return _middleColor
@@ -106,13 +110,13 @@ Namespace VellaZa.Suite.Controls
             End Set
         End Property
 
-        ''' <summary>GradientDirection under another name: Vertical (top to bottom) or Horizontal.</summary>
         Public Property PanelStyle As GradientStyle
             Get
-                Return If(_gradientDirection = LinearGradientMode.Vertical, GradientStyle.Vertical, GradientStyle.Horizontal)
+                Return _panelStyle
             End Get
             Set(ByVal value As GradientStyle)
-                Me.GradientDirection = If(value = GradientStyle.Vertical, LinearGradientMode.Vertical, LinearGradientMode.Horizontal)
+                _panelStyle = value
+                Me.Invalidate()
             End Set
         End Property
 
@@ -253,11 +257,12 @@ Namespace VellaZa.Suite.Controls
                 MyBase.OnPaintBackground(e)
                 Return
             End If
-            Using brush As New LinearGradientBrush(r, _startColor, _endColor, _gradientDirection)
-                If Not _middleColor.IsEmpty Then
+            Dim vertical As Boolean = _panelStyle = GradientStyle.Vertical AndAlso Not _middleColor.IsEmpty
+            Using brush As New LinearGradientBrush(r, _startColor, _endColor, If(vertical, LinearGradientMode.Vertical, _gradientDirection))
+                If vertical Then
                     brush.InterpolationColors = New ColorBlend() With {
-                        .Colors = New Color() {_startColor, _middleColor, _endColor},
-                        .Positions = New Single() {0.0F, 0.5F, 1.0F}
+                        .Colors = New Color() {_startColor, _middleColor, _middleColor, _endColor},
+                        .Positions = New Single() {0.0F, 0.3F, 0.7F, 1.0F}
                     }
                 End If
                 e.Graphics.FillRectangle(brush, r)

@@ -36,7 +36,6 @@ Namespace VellaZa.Suite.Metro.Forms
             MyBase.New()
             Me.SetStyle(ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw Or ControlStyles.AllPaintingInWmPaint, True)
             _windowButtons = New WindowButtonStrip()
-            AddHandler _windowButtons.SizeChanged, AddressOf Me.PlaceWindowButtons
             Me.Controls.Add(_windowButtons)
         End Sub
 
@@ -200,19 +199,15 @@ Namespace VellaZa.Suite.Metro.Forms
 
 #Region " Layout and painting "
 
-        Private Sub PlaceWindowButtons(ByVal sender As Object, ByVal e As EventArgs)
-            _windowButtons.Location = New Point(Me.ClientSize.Width - _windowButtons.Width - 4, 2)
-        End Sub
-
         Protected Overrides Sub OnLoad(ByVal e As EventArgs)
             MyBase.OnLoad(e)
-            Me.PlaceWindowButtons(Me, EventArgs.Empty)
+            _windowButtons.LayoutButtons()
             _windowButtons.BringToFront()
         End Sub
 
         Protected Overrides Sub OnClientSizeChanged(ByVal e As EventArgs)
             MyBase.OnClientSizeChanged(e)
-            If _windowButtons IsNot Nothing Then Me.PlaceWindowButtons(Me, EventArgs.Empty)
+            If _windowButtons IsNot Nothing Then _windowButtons.LayoutButtons()
         End Sub
 
         Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)

@@ -142,22 +142,17 @@ Namespace VellaZa.Suite.Metro.Forms.Controls.WindowButtons
 
     ''' <summary>
     ''' The strip of window buttons in a MetroForm's top right corner. Buttons added to Buttons are shown
-    ''' left to right in the order added.
+    ''' left to right in the order added, and the strip keeps its right edge 4 pixels from its parent's.
     ''' </summary>
     Public Class WindowButtonStrip
-        Inherits FlowLayoutPanel
+        Inherits Panel
 
         Private ReadOnly _buttons As ButtonCollection
 
         Public Sub New()
             MyBase.New()
-            Me.FlowDirection = FlowDirection.LeftToRight
-            Me.WrapContents = False
-            Me.AutoSize = True
-            Me.AutoSizeMode = AutoSizeMode.GrowAndShrink
             Me.BackColor = Color.Transparent
-            Me.Margin = Padding.Empty
-            Me.Padding = Padding.Empty
+            Me.Size = New Size(0, 22)
             _buttons = New ButtonCollection(Me)
         End Sub
 
@@ -166,6 +161,21 @@ Namespace VellaZa.Suite.Metro.Forms.Controls.WindowButtons
                 Return _buttons
             End Get
         End Property
+
+        ''' <summary>Lines the buttons up, sizes the strip to them and puts it in the top right corner.</summary>
+        Friend Sub LayoutButtons()
+            Dim x As Integer = 0
+            For Each b As Button In _buttons
+                b.Location = New Point(x, 0)
+                x += b.Width
+            Next
+            Me.Size = New Size(x, 22)
+            If Me.Parent IsNot Nothing Then Me.Location = New Point(Me.Parent.ClientSize.Width - x - 4, 2)
+        End Sub
+
+        Private Sub Button_SizeChanged(ByVal sender As Object, ByVal e As EventArgs)
+            Me.LayoutButtons()
+        End Sub
 
         Private Class ButtonCollection
             Inherits Collection(Of Button)
@@ -179,12 +189,15 @@ Namespace VellaZa.Suite.Metro.Forms.Controls.WindowButtons
             Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As Button)
                 MyBase.InsertItem(index, item)
                 _strip.Controls.Add(item)
-                _strip.Controls.SetChildIndex(item, index)
+                AddHandler item.SizeChanged, AddressOf _strip.Button_SizeChanged
+                _strip.LayoutButtons()
             End Sub
 
             Protected Overrides Sub RemoveItem(ByVal index As Integer)
+                RemoveHandler Me.Item(index).SizeChanged, AddressOf _strip.Button_SizeChanged
                 _strip.Controls.Remove(Me.Item(index))
                 MyBase.RemoveItem(index)
+                _strip.LayoutButtons()
             End Sub
 
             Protected Overrides Sub SetItem(ByVal index As Integer, ByVal item As Button)
@@ -193,8 +206,9 @@ Namespace VellaZa.Suite.Metro.Forms.Controls.WindowButtons
             End Sub
 
             Protected Overrides Sub ClearItems()
-                _strip.Controls.Clear()
-                MyBase.ClearItems()
+                While Me.Count > 0
+                    Me.RemoveItem(Me.Count - 1)
+                End While
             End Sub
         End Class
 
