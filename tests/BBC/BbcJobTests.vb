@@ -13,7 +13,7 @@ Namespace BBC
     Public Class BbcJobTests
 
         Private Shared Function Sha1(ByVal title As String) As String
-            Return VellaZa.Suite.Core.Cryptography.Hashing.Sha1HashString(BbcRun.Link(title))
+            Return VellaZa.Suite.Core.Cryptography.Hashing.Sha1HashString(New Uri(BbcRun.Link(title)).ToString())
         End Function
 
         <Fact>
@@ -72,10 +72,11 @@ Namespace BBC
             Using run = BbcRun.Start()
                 run.Press(Keys.F11)
                 Dim rows = run.Titles()
-                Assert.Equal(4, rows.Length)
-                Assert.Equal("    ... could not download feed.", rows(0))
-                Assert.Contains("404", rows(1))
-                Assert.Equal("    Press F5 to try again.", rows(3))
+                Assert.Equal(5, rows.Length)
+                Assert.Equal("Please wait, downloading...", rows(0))
+                Assert.Equal("    ... could not download feed.", rows(1))
+                Assert.Contains("404", rows(2))
+                Assert.Equal("    Press F5 to try again.", rows(4))
                 Assert.All(run.Main.lvwItems.Items.Cast(Of ListViewItem), Sub(i) Assert.Null(i.Tag))
             End Using
         End Sub
@@ -245,14 +246,33 @@ Namespace BBC
         <Fact>
         Public Sub SettingsDialogIsFilledFromTheSettingsAndSaveAppliesEachTab()
             BbcRun.Serve(BbcRun.LatestUrl, BbcRun.Rss("Snow closes pass|1", "Rail fares rise|2"))
-            Using run = BbcRun.Start(Sub(s) s.Feeds.RefreshRate = 7)
+            Dim header = IO.Path.Combine(BbcRun.NewFolder(), "header.png")
+            Using image As New Bitmap(260, 60)
+                image.SetPixel(50, 50, Color.Red)
+                image.SetPixel(51, 50, Color.Yellow)
+                image.Save(header, Imaging.ImageFormat.Png)
+            End Using
+            Using run = BbcRun.Start(Sub(s)
+                                         s.Feeds.RefreshRate = 7
+                                         s.Colours.WindowHeader = header
+                                     End Sub)
+                Assert.Equal(New Size(260, 60), run.Main.panelTop.BackgroundImage.Size)
+                Assert.Equal(Color.Red.ToArgb(), run.Main.cboFeeds.BackColor.ToArgb())
+                Assert.Equal(Color.Yellow.ToArgb(), run.Main.cboFeeds.ForeColor.ToArgb())
                 WithSettingsDialog(run, Sub(d)
                                             Assert.Equal(7D, d.numFeeds_RefreshRate.Value)
                                             Assert.True(d.chkFeeds_RefreshRate.Checked)
                                             Assert.True(d.radInterface_WindowPosition_FreeFloating.Checked)
                                             Assert.Equal(75D, d.numInterface_Opacity.Value)
                                             Assert.Equal("Fade", d.cboFeeds_ReadFeed.Text)
+                                            run.Expect("Epic Lulz", Sub(f) BbcRun.Click(f, "OK"))
+                                            BbcRun.ClickLink(d.lnkColours_CopyToClipboard)
+                                            Assert.True(Windows.Forms.Clipboard.ContainsImage())
+                                            BbcRun.ClickLink(d.lnkColours_ResetWindowHeader)
+                                            Assert.Equal("", run.Settings.Colours.WindowHeader)
                                             d.chkGeneral_SkipSummary.Checked = True
+                                            d.chkInterface_ShowInTaskBar.Checked = True
+                                            d.graColours_LeftGradient.MiddleColor = Color.Pink
                                             d.radInterface_WindowPosition_AlwaysOnTop.Checked = True
                                             d.chkInterface_DisableBBCSiteLink.Checked = True
                                             d.chkInterface_EnableOpacity.Checked = False
@@ -265,6 +285,8 @@ Namespace BBC
                                             d.cmdSave.PerformClick()
                                         End Sub)
                 Assert.True(run.Settings.Gui.SkipSummary)
+                Assert.True(run.Main.ShowInTaskbar)
+                Assert.Equal(Color.Pink.ToArgb(), run.Main.graBkg.StartColor.ToArgb())
                 Assert.True(run.Main.TopMost)
                 Assert.False(run.Main.labBBCLogo.Visible)
                 Assert.Equal(1.0, run.Main.Opacity)
@@ -296,6 +318,8 @@ Namespace BBC
 
         <Fact>
         Public Sub StartWithWindowsIsWrittenToAndReadFromMonosRegistry()
+            Dim registry = BbcRun.NewFolder()
+            Dim userRegistry = BbcRun.RedirectRegistry(registry)
             Using run = BbcRun.Start()
                 WithSettingsDialog(run, Sub(d)
                                             Assert.False(d.chkGeneral_StartWithWindows.Checked)
@@ -305,7 +329,7 @@ Namespace BBC
                 Using key = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
                     Assert.Equal("""" & run.App.Locations.File.Application & """ -nofocus", key.GetValue("BBC Desktop News"))
                 End Using
-                Assert.True(IO.Directory.Exists(IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".mono", "registry")))
+                Assert.Contains("-nofocus", IO.File.ReadAllText(IO.Path.Combine(registry, "CurrentUser", "software", "microsoft", "windows", "currentversion", "run", "values.xml")))
                 WithSettingsDialog(run, Sub(d)
                                             Assert.True(d.chkGeneral_StartWithWindows.Checked)
                                             d.chkGeneral_StartWithWindows.Checked = False
@@ -313,6 +337,7 @@ Namespace BBC
                                         End Sub)
                 Assert.False(VellaZa.Suite.Core.Registry.Common.DoesStartWithWindows("BBC Desktop News"))
             End Using
+            BbcRun.RedirectRegistry(userRegistry)
         End Sub
 
         <Fact>

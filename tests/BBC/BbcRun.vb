@@ -33,24 +33,23 @@ Namespace BBC
         Private ReadOnly _timer As New Timer With {.Interval = 50}
 
         Shared Sub New()
-            ' Mono keeps the registry under HOME/.mono/registry: the Run entry goes to a temporary home.
-            Environment.SetEnvironmentVariable("HOME", NewFolder())
             _server = New WebStandIn.Server(_www)
             _server.Start(0)
             WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & _server.Port & "/")
         End Sub
 
         Private Sub New(ByVal configure As Action(Of BbcSettings), ByVal args As String(), ByVal expect As Action(Of BbcRun))
-            For Each folder In IO.Directory.GetDirectories(_www)
-                IO.Directory.Delete(folder, True)
-            Next
-            Serve(LatestUrl, Rss("Middle story|2", "Newest story|1", "Oldest story|3"))
+            If Not IO.File.Exists(PageFile(LatestUrl)) Then Serve(LatestUrl, Rss("Middle story|2", "Newest story|1", "Oldest story|3"))
             DataFolder = NewFolder()
-            Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", DataFolder)
             AddHandler _timer.Tick, AddressOf Answer
             _timer.Start()
 
-            App = New App("Desktop BBC News", "GARVIRIO_DESKTOPBBCNEWS", args, Nothing, Nothing, Nothing, Nothing, Nothing)
+            ' Mono takes the application-data folder from XDG_CONFIG_HOME, which tests of other
+            ' collections set too: made again until it lies in this run's folder.
+            Do
+                Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", DataFolder)
+                App = New App("Desktop BBC News", "GARVIRIO_DESKTOPBBCNEWS", args, Nothing, Nothing, Nothing, Nothing, Nothing)
+            Loop Until App.Locations.Path.ApplicationData.StartsWith(DataFolder)
             SetShared("_app", App)
             BbcCommon.Settings.InitialiseBrowsers()
             SetShared("_appSettings", App.Initialize(Of BbcSettings)())
@@ -156,7 +155,12 @@ Namespace BBC
             Using writer = Xml.XmlWriter.Create(text)
                 feed.SaveAsRss20(writer)
             End Using
-            Return text.ToString()
+            Return text.ToString().Replace("utf-16", "utf-8")
+        End Function
+
+        Private Shared Function PageFile(ByVal url As String) As String
+            Dim address As New Uri(url)
+            Return IO.Path.Combine(_www, address.Host & address.AbsolutePath & address.Query)
         End Function
 
         Friend Shared Function Link(ByVal title As String) As String
@@ -167,6 +171,21 @@ Namespace BBC
             Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "bbc-tests", Guid.NewGuid().ToString("N"))
             IO.Directory.CreateDirectory(folder)
             Return folder
+        End Function
+
+        ''' <summary>
+        ''' Mono keeps the current user's registry under HOME/.mono/registry, HOME read once at its
+        ''' start: this points that store at another folder and returns the one it replaced.
+        ''' </summary>
+        Friend Shared Function RedirectRegistry(ByVal folder As String) As String
+            Dim keyHandler = GetType(Microsoft.Win32.Registry).Assembly.GetType("Microsoft.Win32.KeyHandler")
+            Dim store = keyHandler.GetField("user_store", Flags)
+            Dim previous = CStr(store.GetValue(Nothing))
+            store.SetValue(Nothing, folder)
+            For Each table In {"key_to_handler", "dir_to_handler"}
+                CType(keyHandler.GetField(table, Flags).GetValue(Nothing), Hashtable).Clear()
+            Next
+            Return previous
         End Function
 
         Friend Shared Sub SetShared(ByVal name As String, ByVal value As Object)
@@ -189,7 +208,16 @@ Namespace BBC
                 If expected IsNot Nothing Then
                     _expected.Remove(expected)
                     If text IsNot Nothing Then Messages.Add(text)
-                    expected.Item2.Invoke(form)
+                    ' Run from the message loop, not inside Tick, so the timer still ticks in the
+                    ' modal loops the action opens.
+                    form.BeginInvoke(New Action(Sub()
+                                                    Try
+                                                        expected.Item2.Invoke(form)
+                                                    Catch ex As Exception
+                                                        Messages.Add("UNEXPECTED failure in " & form.Text & ": " & ex.ToString())
+                                                        form.Close()
+                                                    End Try
+                                                End Sub))
                 ElseIf text IsNot Nothing Then
                     Messages.Add("UNEXPECTED " & form.Text & ": " & text)
                     form.Controls.OfType(Of Button)().First().PerformClick()
@@ -207,13 +235,15 @@ Namespace BBC
             _timer.Stop()
             RemoveHandler _timer.Tick, AddressOf Answer
             App.Dispose()
+            For Each folder In IO.Directory.GetDirectories(_www)
+                IO.Directory.Delete(folder, True)
+            Next
             Assert.DoesNotContain(Messages, Function(m) m.StartsWith("UNEXPECTED"))
         End Sub
 
         ''' <summary>Has the web stand-in answer the address with the text.</summary>
         Friend Shared Sub Serve(ByVal url As String, ByVal text As String)
-            Dim address As New Uri(url)
-            Dim file = IO.Path.Combine(_www, address.Host & address.AbsolutePath & address.Query)
+            Dim file = PageFile(url)
             IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(file))
             IO.File.WriteAllText(file, text)
         End Sub

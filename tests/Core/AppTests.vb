@@ -121,13 +121,14 @@ Namespace Core
         <Fact>
         Public Sub StartWithWindowsThenDoesStartWithWindows()
             Dim name = UniqueName()
+            Dim userRegistry = Tests.BBC.BbcRun.RedirectRegistry(Tests.BBC.BbcRun.NewFolder())
             Try
                 Assert.True(VellaZa.Suite.Core.Registry.Common.StartWithWindows(name, "/opt/app/app.exe", "-nofocus", True))
                 Assert.True(VellaZa.Suite.Core.Registry.Common.DoesStartWithWindows(name))
                 Assert.True(VellaZa.Suite.Core.Registry.Common.StartWithWindows(name, "/opt/app/app.exe", "-nofocus", False))
                 Assert.False(VellaZa.Suite.Core.Registry.Common.DoesStartWithWindows(name))
             Finally
-                VellaZa.Suite.Core.Registry.Common.StartWithWindows(name, "", "", False)
+                Tests.BBC.BbcRun.RedirectRegistry(userRegistry)
             End Try
         End Sub
 

@@ -17,10 +17,10 @@ Namespace Forms
 Partial Class Main
 #Region " Variables "
     ''' <summary>
-    ''' True while the load fills and chooses the feed picker, so that choosing the last feed
-    ''' downloads nothing before the settings are applied.
+    ''' True until the load has chosen the last feed and applied the settings, so that neither
+    ''' the feed choice nor the list's first layout downloads or stores anything before then.
     ''' </summary>
-    Private loading As Boolean
+    Private loading As Boolean = True
 
     ''' <summary>
     ''' Where the header was grabbed, while the window is being dragged by it.
@@ -40,14 +40,13 @@ Partial Class Main
     End Property
 
     Private Sub Main_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        loading = True
         Common.Feeds.PopulateComboBox()
         cboFeeds.SelectedIndex = If(Startup.AppSettings.Feeds.LastActiveFeed < cboFeeds.Items.Count, Startup.AppSettings.Feeds.LastActiveFeed, Common.Feeds.Feed_Latest)
-        loading = False
 
         Common.Settings.Apply()
         Common.Settings.SetWindowHeader()
         SetOpacity(False)
+        loading = False
     End Sub
 
     ''' <summary>
@@ -131,7 +130,7 @@ Partial Class Main
     End Sub
 
     Private Sub lvwItems_ColumnWidthChanged(ByVal sender As Object, ByVal e As ColumnWidthChangedEventArgs) Handles lvwItems.ColumnWidthChanged
-        If Startup.AppSettings IsNot Nothing Then Startup.AppSettings.Gui.ColumnWidth = colItem.Width
+        If Not loading Then Startup.AppSettings.Gui.ColumnWidth = colItem.Width
     End Sub
 #End Region
 
