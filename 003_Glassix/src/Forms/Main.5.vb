@@ -369,7 +369,7 @@ Namespace Forms
       If Not userFired Then Return
       ' Both forms are kept: the RTF carries the formatting and Text carries the plain characters.
       Project.Text.ActiveItem.TextRTF = rtbText_Items_Properties_Basic_Text.Rtf
-      Project.Text.ActiveItem.Text = rtbText_Items_Properties_Basic_Text.Text
+      Project.Text.ActiveItem.Text = rtbText_Items_Properties_Basic_Text.Text.TrimEnd(ControlChars.Lf)
     End Sub
 
     Private Sub cmdText_Items_Properties_Basic_ColourEditor_Click(sender As Object, e As EventArgs) Handles cmdText_Items_Properties_Basic_ColourEditor.Click

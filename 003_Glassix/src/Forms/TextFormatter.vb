@@ -181,7 +181,7 @@ Class TextFormatter
     Private Sub graFooter_OkayClicked(sender As Object, e As VellaZa.Suite.Metro.Forms.Controls.MetroFooter.OkayClickedEventArgs) Handles graFooter.OkayClicked
         ' Both the plain text and the formatted RTF are stored, so each stays consistent with the
         ' other.
-        Me.TextItem.Text = rtbText.Text
+        Me.TextItem.Text = rtbText.Text.TrimEnd(ControlChars.Lf)
         Me.TextItem.TextRTF = rtbText.Rtf
         Me.DialogResult = DialogResult.OK
     End Sub

@@ -327,7 +327,7 @@ Namespace Types
 					For Each item In settings.TextItems
 						item._parent = DirectCast(layer, TextLayer)
 						rtf.Rtf = item.TextRTF
-						item.Text = rtf.Text
+						item.Text = rtf.Text.TrimEnd(ControlChars.Lf)
 					Next
 				End If
 

@@ -77,11 +77,11 @@ Namespace Types.Layers
 
         ''' <summary>
         ''' This rebuilds the watermark and the simple brush, since both depend on the document
-        ''' size. It requires Parent to be set.
+        ''' size. Without a document yet (a project loading), Draw builds the watermark later.
         ''' </summary>
         Public Overrides Sub LayerChanged(changeType As LayerChangedEvents)
             MyBase.LayerChanged(changeType)
-            CreateWatermark()
+            If Not Parent Is Nothing Then CreateWatermark()
             backgroundSettings.RecreateLinearGradientBrush()
         End Sub
 
@@ -108,6 +108,7 @@ Namespace Types.Layers
 
             ' The watermark is drawn after the gradient so it stays on top.
             If Common.Features.Edition = Common.Features.Editions.Demo Then
+                If watermarkImage Is Nothing Then CreateWatermark()
                 e.Graphics.DrawImage(watermarkImage, watermarkOffset, watermarkOffset, watermarkImage.Width, watermarkImage.Height)
             End If
 
