@@ -449,6 +449,7 @@ Namespace Glassix
                 m.dlgOpen.FileName = file
                 run.Expect(AddressOf GlassixRun.Accept)
                 m.ctxMenu_LoadProject.PerformClick()
+                run.UseInstalledFont()
                 Assert.Equal(file, run.Doc.Metadata.FileName)
                 Assert.Equal(New Size(120, 19), run.Doc.ImageData.Bitmap.Size)
                 Assert.Equal(120D, m.numProject_Settings_Width.Value)

@@ -66,6 +66,22 @@ Namespace Glassix
             App.Forms.Register(Main, AppForms.RegisterFormOptions.AllowMultiple)
             Main.Show()
             Pump()
+            UseInstalledFont()
+        End Sub
+
+        ''' <summary>
+        ''' libgdiplus 6.1 cannot use a PrivateFontCollection font (its family is "not found" for
+        ''' metrics, DrawString draws missing-glyph boxes at shifting offsets, AddString nothing, and
+        ''' MeasureString heights are now and then garbage near 10^6), so the document's text layer
+        ''' gets the installed copy of the same family (Fonts/visitor1.ttf is DejaVu Sans Mono) and
+        ''' the document is drawn again. Called again after a Load makes a new document.
+        ''' </summary>
+        Friend Sub UseInstalledFont()
+            Dim text = Layer(Of Gx.Types.Layers.TextLayer)()
+            Dim family As New FontFamily(DirectCast(GetType(Gx.Types.Layers.TextLayer).GetField("MainFontFamily", Flags).GetValue(text), FontFamily).Name)
+            GetType(Gx.Types.Layers.TextLayer).GetField("MainFontFamily", Flags).SetValue(text, family)
+            GetType(Gx.Types.Layers.TextLayer).GetField("MainFont", Flags).SetValue(text, New Font(family, 10, FontStyle.Regular, GraphicsUnit.Pixel))
+            Doc.Draw()
         End Sub
 
         Friend ReadOnly Property Settings As Gx.Types.Settings

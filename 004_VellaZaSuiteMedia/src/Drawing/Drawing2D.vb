@@ -170,7 +170,7 @@ Public Class Drawing2D
             strFormat.FormatFlags = StringFormatFlags.MeasureTrailingSpaces
             strFormat.Alignment = StringAlignment.Center
 
-            size = graphics.MeasureString(CStr(c), font, PointF.Empty, strFormat)
+            size = graphics.MeasureString(CStr(c), font, -1, strFormat)
             TotalWidth = CInt(TotalWidth + size.Width)
 
         Next
@@ -200,7 +200,7 @@ Public Class Drawing2D
 
             strFormat.FormatFlags = StringFormatFlags.MeasureTrailingSpaces
             strFormat.Alignment = StringAlignment.Center
-            size = graphics.MeasureString(CStr(c), font, PointF.Empty, strFormat)
+            size = graphics.MeasureString(CStr(c), font, -1, strFormat)
 
             ' Character heights are summed, as if the characters were stacked vertically. An empty
             ' text returns 1.
@@ -229,7 +229,7 @@ Public Class Drawing2D
 
         ' Measures the whole text in one call. Unlike the two methods above, no extra pixel is
         ' added.
-        size = graphics.MeasureString(text, font, PointF.Empty, strFormat)
+        size = graphics.MeasureString(text, font, -1, strFormat)
 
         Return CInt(size.Height)
 
@@ -304,7 +304,7 @@ Public Class Drawing2D
                 strFormat.FormatFlags = StringFormatFlags.MeasureTrailingSpaces
                 strFormat.Alignment = StringAlignment.Center
 
-                size = graphics.MeasureString(CStr(c), font, PointF.Empty, strFormat)
+                size = graphics.MeasureString(CStr(c), font, -1, strFormat)
                 ' x advances by the measured width, the same amount MeasureStringOutlinedWidth
                 ' adds per character.
                 x = CInt(x + size.Width)
