@@ -15,11 +15,11 @@ Namespace BBC
     ''' stand-in from a temporary folder, as the program's proxy.
     ''' </summary>
     Friend NotInheritable Class BbcRun
+        Inherits GuiRun
         Implements IDisposable
 
         Friend Const LatestUrl As String = "http://feeds.bbci.co.uk/news/rss.xml"
         Friend Const WorldUrl As String = "http://feeds.bbci.co.uk/news/world/rss.xml"
-        Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Static Or BindingFlags.Instance
 
         Private Shared ReadOnly _www As String = NewFolder()
         Private Shared _server As WebStandIn.Server
@@ -118,30 +118,6 @@ Namespace BBC
             box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = text).PerformClick()
         End Sub
 
-        Friend Shared Sub ClickLink(ByVal link As LinkLabel)
-            Raise(link, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(link.Links(0)))
-        End Sub
-
-        Friend Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal args As EventArgs)
-            target.GetType().GetMethods(Flags).First(Function(m) m.Name = method AndAlso m.GetParameters().Length = 1).Invoke(target, {args})
-        End Sub
-
-        Friend Shared Sub Pump()
-            For i = 1 To 5
-                Application.DoEvents()
-                Threading.Thread.Sleep(10)
-            Next
-        End Sub
-
-        ''' <summary>Waits, pumping messages, until the condition holds (at most 10 seconds).</summary>
-        Friend Shared Function WaitFor(ByVal condition As Func(Of Boolean)) As Boolean
-            Dim until = Date.Now.AddSeconds(10)
-            Do Until condition() OrElse Date.Now > until
-                Pump()
-            Loop
-            Return condition()
-        End Function
-
         ''' <summary>An RSS 2.0 feed; each item is "title|hours before noon on 15 Dec 2026".</summary>
         Friend Shared Function Rss(ParamArray items As String()) As String
             Dim feed As New SyndicationFeed("BBC News", "", New Uri("http://www.bbc.co.uk/news/"))
@@ -165,12 +141,6 @@ Namespace BBC
 
         Friend Shared Function Link(ByVal title As String) As String
             Return "http://www.bbc.co.uk/news/" & Uri.EscapeDataString(title.ToLowerInvariant().Replace(" ", "-"))
-        End Function
-
-        Friend Shared Function NewFolder() As String
-            Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "bbc-tests", Guid.NewGuid().ToString("N"))
-            IO.Directory.CreateDirectory(folder)
-            Return folder
         End Function
 
         ''' <summary>

@@ -15,9 +15,8 @@ Namespace Glassix
     ''' test queued; one nobody expected is recorded and cancelled, so a test fails instead of hanging.
     ''' </summary>
     Friend NotInheritable Class GlassixRun
+        Inherits GuiRun
         Implements IDisposable
-
-        Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Static Or BindingFlags.Instance
 
         Friend ReadOnly App As App
         Friend ReadOnly Main As Gx.Forms.Main
@@ -136,38 +135,8 @@ Namespace Glassix
             handler?.DynamicInvoke(swatch, New ColorPickerContainer.ColorSelectedEventArgs(colour))
         End Sub
 
-        Friend Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal args As EventArgs)
-            target.GetType().GetMethods(Flags).First(Function(m) m.Name = method AndAlso m.GetParameters().Length = 1).Invoke(target, {args})
-        End Sub
-
-        Friend Shared Sub ClickLink(ByVal link As LinkLabel)
-            Raise(link, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(link.Links(0)))
-        End Sub
-
         Friend Shared Function Member(ByVal target As Object, ByVal name As String) As Object
             Return target.GetType().GetProperty(name, Flags).GetValue(target)
-        End Function
-
-        Friend Shared Sub Pump()
-            For i = 1 To 5
-                Application.DoEvents()
-                Threading.Thread.Sleep(10)
-            Next
-        End Sub
-
-        ''' <summary>Waits, pumping messages, until the condition holds (at most 15 seconds).</summary>
-        Friend Shared Function WaitFor(ByVal condition As Func(Of Boolean)) As Boolean
-            Dim until = Date.Now.AddSeconds(15)
-            Do Until condition() OrElse Date.Now > until
-                Pump()
-            Loop
-            Return condition()
-        End Function
-
-        Friend Shared Function NewFolder() As String
-            Dim folder = Path.Combine(Path.GetTempPath(), "glassix-tests", Guid.NewGuid().ToString("N"))
-            Directory.CreateDirectory(folder)
-            Return folder
         End Function
 
         Friend Shared Sub SavePng(ByVal fileName As String, ByVal width As Integer, ByVal height As Integer, ByVal paint As Action(Of Bitmap))
