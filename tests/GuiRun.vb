@@ -25,8 +25,8 @@ Friend MustInherit Class GuiRun
     End Sub
 
     ''' <summary>Waits, pumping messages, until the condition holds (at most 15 seconds).</summary>
-    Friend Shared Function WaitFor(ByVal condition As Func(Of Boolean)) As Boolean
-        Dim until = Date.Now.AddSeconds(15)
+    Friend Shared Function WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Double = 15) As Boolean
+        Dim until = Date.Now.AddSeconds(seconds)
         Do Until condition() OrElse Date.Now > until
             Pump()
         Loop

@@ -1,6 +1,7 @@
 ' Stand-in for the maker's VellaZa.Suite.FileSystem library (not in this repository): JSON load and
 ' save through Newtonsoft.Json. Type names are written where a declared type is not the object's own,
-' so a list of an abstract base type keeps its concrete items.
+' so a list of an abstract base type keeps its concrete items; a Bitmap is written as its PNG bytes.
+Imports System.Drawing
 Imports Newtonsoft.Json
 
 Namespace VellaZa.Suite.FileSystem.IO
@@ -17,6 +18,7 @@ Namespace VellaZa.Suite.FileSystem.IO
             Private Shared Function CreateSettings(ByVal options As SerializerOptions) As JsonSerializerSettings
                 Return New JsonSerializerSettings With {
                     .TypeNameHandling = TypeNameHandling.Auto,
+                    .Converters = {New BitmapConverter()},
                     .Formatting = If(options = SerializerOptions.Indented, Formatting.Indented, Formatting.None)}
             End Function
 
@@ -43,6 +45,23 @@ Namespace VellaZa.Suite.FileSystem.IO
                     Return ex.Message
                 End Try
             End Function
+
+            Private Class BitmapConverter
+                Inherits JsonConverter(Of Bitmap)
+
+                Public Overrides Sub WriteJson(ByVal writer As JsonWriter, ByVal value As Bitmap, ByVal serializer As JsonSerializer)
+                    Using stream As New System.IO.MemoryStream()
+                        value.Save(stream, Imaging.ImageFormat.Png)
+                        writer.WriteValue(stream.ToArray())
+                    End Using
+                End Sub
+
+                Public Overrides Function ReadJson(ByVal reader As JsonReader, ByVal objectType As Type, ByVal existingValue As Bitmap, ByVal hasExistingValue As Boolean, ByVal serializer As JsonSerializer) As Bitmap
+                    Dim bytes = serializer.Deserialize(Of Byte())(reader)
+                    ' GDI+ reads a Bitmap's stream while the Bitmap lives, so the stream stays open.
+                    Return If(bytes Is Nothing, Nothing, New Bitmap(New System.IO.MemoryStream(bytes)))
+                End Function
+            End Class
 
         End Class
 

@@ -32,6 +32,21 @@ Namespace Glassix
             Return Enumerable.Range(0, b.Width * b.Height).Select(Function(i) b.GetPixel(i Mod b.Width, i \ b.Width).ToArgb()).ToArray()
         End Function
 
+        ''' <summary>Adds logo.png (10x10, red left half, blue right half) through the Images Add button and its Open dialog.</summary>
+        Private Shared Function AddImage(ByVal run As GlassixRun) As Gxl.ImageLayer.ImageItem
+            Dim png = Path.Combine(run.DataFolder, "logo.png")
+            GlassixRun.SavePng(png, 10, 10, Sub(b)
+                                                Using g = Graphics.FromImage(b)
+                                                    g.Clear(Color.Red)
+                                                    g.FillRectangle(Brushes.Blue, 5, 0, 5, 10)
+                                                End Using
+                                            End Sub)
+            run.Main.dlgOpen.FileName = png
+            run.Expect(AddressOf GlassixRun.Accept)
+            run.Main.cmdImages_Items_List_Add.PerformClick()
+            Return Gx.Project.Images.ActiveItem
+        End Function
+
         Private Shared Function IsRed(ByVal c As Color) As Boolean
             Return c.R > 200 AndAlso c.G < 80 AndAlso c.B < 80
         End Function
@@ -310,8 +325,8 @@ Namespace Glassix
                 m.numText_Items_Properties_Position_Custom_X.Value = 40
                 Assert.Equal(40, item.X)
 
+                ' Nothing selected in the formatter: the solid colour goes to the whole text.
                 run.Expect(Sub(f)
-                               DirectCast(f, Gx.Forms.TextFormatter).rtbText.Select(0, 3)
                                GlassixRun.Pick(DirectCast(f, Gx.Forms.TextFormatter).labSolid_Colour, Color.Red)
                                GlassixRun.Click(f, "Use")
                            End Sub)
@@ -338,21 +353,7 @@ Namespace Glassix
         Public Sub J12_ImageItemsAreAddedMovedSizedRotatedAndFaded()
             Using run As New GlassixRun()
                 Dim m = run.Main
-                Dim png = Path.Combine(run.DataFolder, "logo.png")
-                GlassixRun.SavePng(png, 10, 10, Sub(b)
-                                                    Using g = Graphics.FromImage(b)
-                                                        g.Clear(Color.Red)
-                                                        g.FillRectangle(Brushes.Blue, 5, 0, 5, 10)
-                                                    End Using
-                                                End Sub)
-                ' What cmdImages_Items_List_Add_Click does once its Open dialog returns the file: in the
-                ' test host (not in the program) that handler hangs after a dialog answered by the test.
-                Dim item As New Gxl.ImageLayer.ImageItem(Gx.Project.Layers.GetImageLayer) With {.Name = Path.GetFileNameWithoutExtension(png)}
-                item.Image = DirectCast(VellaZa.Suite.FileSystem.ImageExtensions.LoadAsImage(png, Imaging.PixelFormat.Format32bppPArgb), Bitmap)
-                Dim row = item.Initialise(m.lvwImages_Items_List)
-                Gx.Project.Layers.GetImageLayer.ImageSettings.Items.Add(item)
-                row.Select(False)
-                run.Doc.Draw()
+                Dim item = AddImage(run)
                 Assert.Equal({"logo", "10", "10"}, {item.Name, item.Width.ToString(), item.Height.ToString()})
 
                 m.numImages_Items_PositionX.Value = 20
@@ -437,6 +438,7 @@ Namespace Glassix
                 m.txtProject_Settings_Information_Name.Text = "Saved bar"
                 m.lvwText_Items_List.Items(0).Select(False)
                 m.rtbText_Items_Properties_Basic_Text.Text = "Saved"
+                AddImage(run).X = 30
                 m.dlgSave.FileName = file
                 run.Expect(AddressOf GlassixRun.Accept)
                 m.ctxMenu_SaveProjectAs.PerformClick()
@@ -458,6 +460,9 @@ Namespace Glassix
                 Assert.Equal("Lines:Thin", run.Layer(Of Gxl.BackgroundScanlineLayer).ScanlineSettings.ActiveScanlineGroupName)
                 Assert.Equal("Saved bar", run.Doc.Information.Name)
                 Assert.Equal("Saved", run.Layer(Of Gxl.TextLayer).TextSettings.TextItems.Single().Text)
+                Dim logo = run.Layer(Of Gxl.ImageLayer).ImageSettings.Items.Single()
+                Assert.Equal({"logo", "10", "10", "30"}, {logo.Name, logo.Width.ToString(), logo.Height.ToString(), logo.X.ToString()})
+                Assert.Equal({Color.Red.ToArgb(), Color.Blue.ToArgb()}, {logo.Image.GetPixel(2, 2).ToArgb(), logo.Image.GetPixel(7, 7).ToArgb()})
                 Assert.Equal(image, Snapshot(run))
 
                 IO.File.Delete(file)

@@ -119,6 +119,7 @@ Namespace Glassix
         ''' test put in the dialog beforehand.
         ''' </summary>
         Friend Shared Sub Accept(ByVal dialog As Form)
+            WaitFor(Function() False, 0.5)
             dialog.BeginInvoke(New MethodInvoker(AddressOf DirectCast(dialog.AcceptButton, Button).PerformClick))
         End Sub
 

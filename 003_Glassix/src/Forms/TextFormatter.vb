@@ -254,9 +254,9 @@ Class TextFormatter
         If rtbText.TextLength = 0 Then Exit Sub
 
         userFired = False
-        'look at existing selection as a starting point.
+        'look at existing selection as a starting point (kept within the text: Mono's SelectAll selects one past its end).
         Dim selPos As Integer = If(rtbText.TextLength > 0, rtbText.SelectionStart, 0)
-        Dim selLen As Integer = If(rtbText.TextLength > 0, rtbText.SelectionLength, rtbText.TextLength)
+        Dim selLen As Integer = If(rtbText.TextLength > 0, Math.Min(rtbText.SelectionLength, rtbText.TextLength - selPos), rtbText.TextLength)
 
         'get the start color of the selection
         rtbText.Select(selPos, 1)
