@@ -182,8 +182,8 @@ Class Feeds
             ' Sorts ascending by PubDate only. List.Sort is not stable, so items with equal dates
             ' can come out in any order.
             compareFeeds.Sort()
-            'The default sort order is to show new items at the bottom (End) of the list
-            'If the new items are to be shown at the top (Beginning) of the list, then
+            'The default sort order is to show new items at the Bottom of the list
+            'If the new items are to be shown at the Top of the list, then
             'the compareFeeds list will be reversed
             If Startup.AppSettings.Feeds.NewestLocation = Types.SettingsClasses.FeedsSettings.NewestLocations.Top Then
                 compareFeeds.Reverse()
@@ -222,7 +222,7 @@ Class Feeds
     ''' leaves the row looking unread.
     ''' </summary>
     Friend Shared Sub HighlightReadFeeds()
-        For Each item As ListViewItem In Forms.Main.lvwItems.Items
+        For Each item As ListViewItem In Forms.Main.lvwItems.Items.Cast(Of ListViewItem).ToArray()
             If Not item.Tag Is Nothing Then
                 Dim newFeedItem As SyndicationItem = CType(item.Tag, SyndicationItem)
                 Try

@@ -44,6 +44,8 @@ Partial Class Main
         cboFeeds.SelectedIndex = If(Startup.AppSettings.Feeds.LastActiveFeed < cboFeeds.Items.Count, Startup.AppSettings.Feeds.LastActiveFeed, Common.Feeds.Feed_Latest)
 
         Common.Settings.Apply()
+        ' Bounds that the framework put back were kept without the header: SetWindowHeader takes it off again.
+        If StartPosition = FormStartPosition.Manual AndAlso Startup.AppSettings.Gui.HideWindowHeader Then Height += 60
         Common.Settings.SetWindowHeader()
         SetOpacity(False)
         loading = False
