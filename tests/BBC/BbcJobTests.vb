@@ -16,15 +16,42 @@ Namespace BBC
             Return VellaZa.Suite.Core.Cryptography.Hashing.Sha1HashString(New Uri(BbcRun.Link(title)).ToString())
         End Function
 
+        ''' <summary>
+        ''' Startup.Main, with the crash reporter: the first start asks before it downloads, lists the
+        ''' latest news and has its header hidden; the restart keeps the window's height.
+        ''' </summary>
         <Fact>
-        Public Sub StartListsTheLatestNewsNewestFirstAndSavesTheSettingsOnClose()
-            Dim run = BbcRun.Start()
-            Using run
-                Assert.Equal({"Newest story", "Middle story", "Oldest story"}, run.Titles())
-                Assert.Equal(BbcCommon.Feeds.Feed_Latest, run.Main.cboFeeds.SelectedIndex)
-                Assert.Equal("Title: Newest story" & vbNewLine & "Description: About Newest story", run.Row("Newest story").ToolTipText)
+        Public Sub StartListsTheLatestNewsAndARestartKeepsTheSettingsAndTheSize()
+            BbcRun.Serve(BbcRun.LatestUrl, BbcRun.Rss("Middle story|2", "Newest story|1", "Oldest story|3"))
+            Dim folder = BbcRun.NewFolder(), data = IO.Path.Combine(folder, "Desktop BBC News")
+            Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", folder)
+            Dim shown As Object() = Nothing, closedHeight = 0, restartHeight = 0
+            Using gui As New GuiRun()
+                gui.Expect("Download Feed", Sub(f) GuiRun.Click(f, "Yes"))
+                gui.Expect("Window Header", Sub(f) GuiRun.Click(f, "OK"))
+                gui.StartMain(Sub() Global.BBC.Startup.Main({}), Function() BbcCommon.Forms.Main,
+                              Function(f)
+                                  Dim m = DirectCast(f, BbcForms.Main)
+                                  Dim titles = m.lvwItems.Items.Cast(Of ListViewItem).Where(Function(i) i.Tag IsNot Nothing).Select(Function(i) i.Text)
+                                  If shown Is Nothing AndAlso titles.Any() Then
+                                      shown = {m.cboFeeds.Items.Count > BbcCommon.Feeds.Feed_Technology, m.cboFeeds.SelectedIndex, String.Join(",", titles), Global.BBC.Startup.Pique IsNot Nothing}
+                                      m.BeginInvoke(New Action(AddressOf m.ctxForms_HideWindowHeader.PerformClick))
+                                  End If
+                                  closedHeight = m.Height
+                                  Return Not m.panelTop.Visible
+                              End Function)
+                gui.StartMain(Sub() Global.BBC.Startup.Main({}), Function() BbcCommon.Forms.Main,
+                              Function(f)
+                                  restartHeight = f.Height
+                                  Return True
+                              End Function)
             End Using
-            Assert.Contains("""ShownFirstTimeDownloadFeed"": true", IO.File.ReadAllText(IO.Path.Combine(run.DataFolder, "Desktop BBC News", "Settings.jso")))
+            Assert.Equal(New Object() {True, BbcCommon.Feeds.Feed_Latest, "Newest story,Middle story,Oldest story", True}, shown)
+            Assert.Equal(closedHeight, restartHeight)
+            Dim settings = IO.File.ReadAllText(IO.Path.Combine(data, "Settings.jso"))
+            Assert.Contains("""ShownFirstTimeDownloadFeed"": true", settings)
+            Assert.Contains("""HideWindowHeader"": true", settings)
+            Assert.Contains("""LaunchCount"": 2", IO.File.ReadAllText(IO.Path.Combine(data, "Framework.jso")))
         End Sub
 
         <Fact>
@@ -101,7 +128,7 @@ Namespace BBC
                 Assert.All(run.Main.lvwItems.Items.Cast(Of ListViewItem), Sub(i) Assert.Equal(1, i.ImageIndex))
                 Assert.Equal(3, IO.File.ReadAllLines(run.ReadCacheFile).Count(Function(l) l.EndsWith("=1")))
 
-                BbcRun.Serve(BbcRun.LatestUrl, BbcRun.Rss("Newest story|1", "Fresh story|0"))
+                BbcRun.Serve(BbcRun.LatestUrl, BbcRun.Rss("Middle story|2", "Newest story|1", "Oldest story|3", "Fresh story|0"))
                 run.Settings.Feeds.ReadFeed = ReadFeedFlags.Highlight
                 run.Press(Keys.F5)
                 Assert.Equal(Color.DodgerBlue, run.Row("Newest story").ForeColor)
@@ -366,7 +393,7 @@ Namespace BBC
                                             BbcRun.ClickLink(d.lnkAbout_CheckForUpdate)
                                             d.cmdCancel.PerformClick()
                                         End Sub)
-                Assert.Contains(run.Messages, Function(m) m.StartsWith("Desktop BBC News 9.9 is available"))
+                Assert.Contains(run.Messages, Function(m) m.Contains("Desktop BBC News 9.9 is available"))
             End Using
         End Sub
 

@@ -15,7 +15,7 @@ Namespace BBC
             Dim settings As New Global.BBC.Types.Settings
             settings.Filters.Exclude = "election;*STORM*"
             settings.Filters.Alert = "Flood*"
-            BbcRun.SetShared("_appSettings", settings)
+            BbcRun.SetShared(GetType(Global.BBC.Startup), "_appSettings", settings)
             Assert.True(BbcCommon.Filters.IsExcluded("Election"))
             Assert.False(BbcCommon.Filters.IsExcluded("UK election result"))
             Assert.True(BbcCommon.Filters.IsExcluded("Big storm hits coast"))
@@ -32,7 +32,7 @@ Namespace BBC
                 BbcCommon.Feeds.ShowFeed(New SyndicationItem("No link", "", Nothing), row, False)
                 run.Expect("Read News Item", Sub(f) BbcRun.Click(f, "OK"))
                 BbcCommon.Feeds.ShowFeed(New SyndicationItem("File", "", New Uri("file:///etc/hostname")), row, True)
-                Assert.Equal(2, run.Messages.Where(Function(m) m.StartsWith("The selected item doesn't appear to point")).Count())
+                Assert.Equal(2, run.Messages.Where(Function(m) m.Contains("The selected item doesn't appear to point")).Count())
                 Assert.Null(BbcCommon.Forms.Summary)
                 Assert.Equal(0, row.ImageIndex)
                 Assert.False(IO.File.Exists(run.ReadCacheFile))

@@ -1,4 +1,3 @@
-Imports System.Net
 Imports System.Reflection
 Imports System.ServiceModel.Syndication
 Imports VellaZa.Suite.Core.AppFramework
@@ -10,39 +9,22 @@ Namespace BBC
 
     ''' <summary>
     ''' Starts the program the way Startup.Main does (App, browser list, settings, locations, About
-    ''' data, main form registered and shown) with its application data in a temporary folder, and
-    ''' answers the modal windows a test expects. Feeds and the update answer are served by the web
-    ''' stand-in from a temporary folder, as the program's proxy.
+    ''' data, main form registered and shown) with its application data in a temporary folder, its
+    ''' feeds served by the web stand-in.
     ''' </summary>
     Friend NotInheritable Class BbcRun
         Inherits GuiRun
-        Implements IDisposable
 
         Friend Const LatestUrl As String = "http://feeds.bbci.co.uk/news/rss.xml"
         Friend Const WorldUrl As String = "http://feeds.bbci.co.uk/news/world/rss.xml"
 
-        Private Shared ReadOnly _www As String = NewFolder()
-        Private Shared _server As WebStandIn.Server
-
         Friend ReadOnly App As App
         Friend ReadOnly Main As BbcForms.Main
         Friend ReadOnly DataFolder As String
-        ''' <summary>The text of every message box answered, in order.</summary>
-        Friend ReadOnly Messages As New List(Of String)
-        Private ReadOnly _expected As New List(Of Tuple(Of String, Action(Of Form)))
-        Private ReadOnly _timer As New Timer With {.Interval = 50}
-
-        Shared Sub New()
-            _server = New WebStandIn.Server(_www)
-            _server.Start(0)
-            WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & _server.Port & "/")
-        End Sub
 
         Private Sub New(ByVal configure As Action(Of BbcSettings), ByVal args As String(), ByVal expect As Action(Of BbcRun))
             If Not IO.File.Exists(PageFile(LatestUrl)) Then Serve(LatestUrl, Rss("Middle story|2", "Newest story|1", "Oldest story|3"))
             DataFolder = NewFolder()
-            AddHandler _timer.Tick, AddressOf Answer
-            _timer.Start()
 
             ' Mono takes the application-data folder from XDG_CONFIG_HOME, which tests of other
             ' collections set too: made again until it lies in this run's folder.
@@ -50,11 +32,11 @@ Namespace BBC
                 Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", DataFolder)
                 App = New App("Desktop BBC News", "GARVIRIO_DESKTOPBBCNEWS", args, Nothing, Nothing, Nothing, Nothing, Nothing)
             Loop Until App.Locations.Path.ApplicationData.StartsWith(DataFolder)
-            SetShared("_app", App)
+            SetShared(GetType(Global.BBC.Startup), "_app", App)
             BbcCommon.Settings.InitialiseBrowsers()
-            SetShared("_appSettings", App.Initialize(Of BbcSettings)())
-            CallShared("Setup_Locations")
-            CallShared("Setup_About")
+            SetShared(GetType(Global.BBC.Startup), "_appSettings", App.Initialize(Of BbcSettings)())
+            CallShared(GetType(Global.BBC.Startup), "Setup_Locations")
+            CallShared(GetType(Global.BBC.Startup), "Setup_About")
             Settings.Notifications.ShownFirstTimeDownloadFeed = True
             If configure IsNot Nothing Then configure(Settings)
 
@@ -106,18 +88,6 @@ Namespace BBC
             Pump()
         End Sub
 
-        ''' <summary>
-        ''' Once a window captioned caption opens (a message box or a dialog), action gets it.
-        ''' </summary>
-        Friend Sub Expect(ByVal caption As String, ByVal action As Action(Of Form))
-            _expected.Add(Tuple.Create(caption, action))
-        End Sub
-
-        ''' <summary>Presses the message box button with that text.</summary>
-        Friend Shared Sub Click(ByVal box As Form, ByVal text As String)
-            box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = text).PerformClick()
-        End Sub
-
         ''' <summary>An RSS 2.0 feed; each item is "title|hours before noon on 15 Dec 2026".</summary>
         Friend Shared Function Rss(ParamArray items As String()) As String
             Dim feed As New SyndicationFeed("BBC News", "", New Uri("http://www.bbc.co.uk/news/"))
@@ -132,11 +102,6 @@ Namespace BBC
                 feed.SaveAsRss20(writer)
             End Using
             Return text.ToString().Replace("utf-16", "utf-8")
-        End Function
-
-        Private Shared Function PageFile(ByVal url As String) As String
-            Dim address As New Uri(url)
-            Return IO.Path.Combine(_www, address.Host & address.AbsolutePath & address.Query)
         End Function
 
         Friend Shared Function Link(ByVal title As String) As String
@@ -158,64 +123,15 @@ Namespace BBC
             Return previous
         End Function
 
-        Friend Shared Sub SetShared(ByVal name As String, ByVal value As Object)
-            GetType(Global.BBC.Startup).GetField(name, Flags).SetValue(Nothing, value)
-        End Sub
-
-        Private Shared Sub CallShared(ByVal name As String)
-            GetType(Global.BBC.Startup).GetMethod(name, Flags).Invoke(Nothing, Nothing)
-        End Sub
-
-        ''' <summary>
-        ''' Hands each expected window to its action; a message box nobody expected is recorded and
-        ''' closed with its first button, so that a test fails instead of hanging.
-        ''' </summary>
-        Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
-            For Each form In Application.OpenForms.Cast(Of Form).ToArray()
-                If Not form.Visible OrElse form Is Main Then Continue For
-                Dim text = TryCast(form.GetType().GetField("msgbox_text", Flags)?.GetValue(form), String)
-                Dim expected = _expected.FirstOrDefault(Function(x) x.Item1 = form.Text)
-                If expected IsNot Nothing Then
-                    _expected.Remove(expected)
-                    If text IsNot Nothing Then Messages.Add(text)
-                    ' Run from the message loop, not inside Tick, so the timer still ticks in the
-                    ' modal loops the action opens.
-                    form.BeginInvoke(New Action(Sub()
-                                                    Try
-                                                        expected.Item2.Invoke(form)
-                                                    Catch ex As Exception
-                                                        Messages.Add("UNEXPECTED failure in " & form.Text & ": " & ex.ToString())
-                                                        form.Close()
-                                                    End Try
-                                                End Sub))
-                ElseIf text IsNot Nothing Then
-                    Messages.Add("UNEXPECTED " & form.Text & ": " & text)
-                    form.Controls.OfType(Of Button)().First().PerformClick()
-                End If
-            Next
-        End Sub
-
         ''' <summary>Closes the windows as the user does and ends as Startup.Main does.</summary>
-        Public Sub Dispose() Implements IDisposable.Dispose
+        Public Overrides Sub Dispose()
             For Each form In Application.OpenForms.Cast(Of Form).Where(Function(f) f IsNot Main).ToArray()
                 form.Close()
             Next
             Main.Close()
             Pump()
-            _timer.Stop()
-            RemoveHandler _timer.Tick, AddressOf Answer
             App.Dispose()
-            For Each folder In IO.Directory.GetDirectories(_www)
-                IO.Directory.Delete(folder, True)
-            Next
-            Assert.DoesNotContain(Messages, Function(m) m.StartsWith("UNEXPECTED"))
-        End Sub
-
-        ''' <summary>Has the web stand-in answer the address with the text.</summary>
-        Friend Shared Sub Serve(ByVal url As String, ByVal text As String)
-            Dim file = PageFile(url)
-            IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(file))
-            IO.File.WriteAllText(file, text)
+            MyBase.Dispose()
         End Sub
 
     End Class

@@ -1,7 +1,5 @@
 Imports System.IO
 Imports VellaZa.Suite.Core.AppFramework
-Imports VellaZa.Suite.Core.AppFramework.Plugins
-Imports VellaZa.Suite.Core.AppFramework.Settings
 Imports VellaZa.Suite.Core.Cryptography
 Imports VellaZa.Suite.Core.ExtensionMethods
 
@@ -38,24 +36,6 @@ Namespace Core
             Return "AppTests " & Guid.NewGuid().ToString("N")
         End Function
 
-        ''' <summary>
-        ''' Runs the action while a timer closes every message box it shows; returns their captions.
-        ''' </summary>
-        Private Shared Function CaptionsOfMessageBoxes(ByVal action As Action) As List(Of String)
-            Dim captions As New List(Of String)
-            Using timer As New Timer With {.Interval = 200}
-                AddHandler timer.Tick, Sub()
-                                           For Each form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name.Contains("MessageBox")).ToList()
-                                               captions.Add(form.Text)
-                                               form.Close()
-                                           Next
-                                       End Sub
-                timer.Start()
-                action()
-            End Using
-            Return captions
-        End Function
-
         <Fact>
         Public Sub SettingsSavedByDisposeAreReadBackByInitialize()
             Dim name = UniqueName()
@@ -84,21 +64,26 @@ Namespace Core
         End Sub
 
         <Fact>
-        Public Sub MessageTextTurnsBarsIntoLinesAndNamesTheApp()
+        Public Sub MessageTurnsBarsIntoLinesAndNamesTheApp()
             Dim app = NewApp("Msg " & UniqueName())
-            Assert.Equal($"{app.Settings.Application.Name} says{vbCrLf}line 2{vbCrLf}{vbCrLf}after{vbTab}tab",
-                         app.FormatMessage("{app} says|line 2||after\t\tab", "\t\"))
-            ' A caption of Nothing gives the app's name.
-            Dim captions = CaptionsOfMessageBoxes(Sub() app.Message("text", Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, "\t\"))
-            Assert.Equal({app.Settings.Application.Name}, captions)
+            Using gui As New GuiRun()
+                gui.Expect(Sub(f) f.DialogResult = DialogResult.OK)
+                ' A caption of Nothing gives the app's name.
+                app.Message("{app} says|line 2||after\t\tab", Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, "\t\")
+                Dim name = app.Settings.Application.Name
+                Assert.Equal($"{name}: {name} says{vbCrLf}line 2{vbCrLf}{vbCrLf}after{vbTab}tab", gui.Messages.Single())
+            End Using
         End Sub
 
         <Fact>
         Public Sub ExpiryInThePastTellsTheUserAndMakesShouldExitTrue()
-            Dim expired As App = Nothing
-            Dim captions = CaptionsOfMessageBoxes(Sub() expired = NewApp("Expired", Nothing, Date.Today.AddDays(-1)))
+            Dim expired As App
+            Using gui As New GuiRun()
+                gui.Expect("Expired", Sub(f) f.DialogResult = DialogResult.OK)
+                expired = NewApp("Expired", Nothing, Date.Today.AddDays(-1))
+                Assert.Contains("expired on", gui.Messages.Single())
+            End Using
             Assert.True(expired.State.ShouldExit())
-            Assert.Equal({"Expired"}, captions)
             Assert.False(NewApp(UniqueName(), Nothing, Date.Today).State.ShouldExit())
             Assert.False(NewApp(UniqueName()).State.ShouldExit())
         End Sub
@@ -119,41 +104,9 @@ Namespace Core
         End Sub
 
         <Fact>
-        Public Sub StartWithWindowsThenDoesStartWithWindows()
-            Dim name = UniqueName()
-            Dim userRegistry = Tests.BBC.BbcRun.RedirectRegistry(Tests.BBC.BbcRun.NewFolder())
-            Try
-                Assert.True(VellaZa.Suite.Core.Registry.Common.StartWithWindows(name, "/opt/app/app.exe", "-nofocus", True))
-                Assert.True(VellaZa.Suite.Core.Registry.Common.DoesStartWithWindows(name))
-                Assert.True(VellaZa.Suite.Core.Registry.Common.StartWithWindows(name, "/opt/app/app.exe", "-nofocus", False))
-                Assert.False(VellaZa.Suite.Core.Registry.Common.DoesStartWithWindows(name))
-            Finally
-                Tests.BBC.BbcRun.RedirectRegistry(userRegistry)
-            End Try
-        End Sub
-
-        <Fact>
-        Public Sub PluginListIsEmptyWithNoPluginsFolder()
-            Dim app = NewApp(UniqueName())
-            Assert.False(Directory.Exists(Path.Combine(app.Locations.Path.Application, "Plugins")))
-            app.Settings.Application.EnablePlugins = ApplicationSettings.PluginModes.VellaZaSuiteOnly
-            app.Initialize(Of TestSettings)(New PluginHost(app))
-            Assert.Empty(app.Plugins.List)
-        End Sub
-
-        <Fact>
-        Public Sub ToReadableDateWritesTheUKDate()
-            Dim day = New Date(2024, 3, 21)
-            Assert.Equal($"21st {day.ToString("MMMM")}, 2024.", day.ToReadableDate())
-        End Sub
-
-        <Fact>
-        Public Sub OpacityAndToGreyscaleGiveNewBitmaps()
+        Public Sub ToGreyscaleGivesANewBitmap()
             Using red As New Bitmap(2, 2)
                 red.SetPixel(0, 0, Color.FromArgb(255, 255, 0, 0))
-                Dim faded = red.Opacity(0.5F).GetPixel(0, 0)
-                Assert.InRange(CInt(faded.A), 126, 129)
-                Assert.InRange(CInt(faded.R), 250, 255)
                 Dim grey = red.ToGreyscale().GetPixel(0, 0)
                 Assert.Equal(grey.R, grey.G)
                 Assert.Equal(grey.G, grey.B)

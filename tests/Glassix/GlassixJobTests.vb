@@ -53,28 +53,37 @@ Namespace Glassix
 
         <Fact>
         Public Sub J01_StartOpensTheMainWindowAndClosingSavesTheSettings()
-            Dim run As New GlassixRun(settingsJson:="{""Advanced"":{""CheckForUpdateFrequency"":3}}")
-            Dim m = run.Main
-            Dim timersStopped As Boolean
-            AddHandler m.FormClosed, Sub() timersStopped = Not m.tmrCheckForUpdate.Enabled AndAlso Not m.tmrRegisteredPluginVersionCheck.Enabled
+            Dim folder = GuiRun.NewFolder(), data = Path.Combine(folder, "Glassix")
+            Dim scanlines = Path.Combine(data, "Data", "Graphics", "Scanlines")
+            Directory.CreateDirectory(scanlines)
+            GlassixRun.SavePng(Path.Combine(scanlines, "Shadow Mask_Light.png"), 1, 2, Sub(b) b.SetPixel(0, 0, Color.Black))
+            File.WriteAllText(Path.Combine(data, "Settings.jso"), "{""Advanced"":{""CheckForUpdateFrequency"":3}}")
+            Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", folder)
+            ' Under the test host the program's folder is the test host's: its font is put there for this start.
+            Dim fonts = Path.Combine(Application.StartupPath, "Fonts"), madeFonts = Not Directory.Exists(fonts)
+            Directory.CreateDirectory(fonts)
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Fonts", "visitor1.ttf"), Path.Combine(fonts, "visitor1.ttf"), True)
+            Dim m As Gx.Forms.Main = Nothing, shown As Object() = Nothing
             Try
-                Assert.Equal(3, run.Settings.Advanced.CheckForUpdateFrequency)
-                Assert.Equal(10, m.lvwSections.Items.Count)
-                Assert.Equal(SectionFlags.Information_License, m.ActiveSection)
-                Assert.Equal(3, m.cboProject_Layers_Quality.Items.Count)
-                Assert.Equal(4, m.cboForeground_Highlight_Properties_GradientDirection.Items.Count)
-                Assert.Equal({"<none>", "Thin", "Light"}, m.lvwBackground_Scanlines_List.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
-                Assert.Equal({"Userbar", "Banner", "Badges", "Buttons"}, m.ctxProject_Settings_Presets.Items.Cast(Of ToolStripItem).Select(Function(i) i.Text))
-                Assert.NotNull(run.Doc)
-                Assert.True(run.Preview.Visible)
-                Assert.Equal(New Size(350, 19), run.Preview.picImage.Image.Size)
-                Assert.True(m.tmrCheckForUpdate.Enabled)
+                Using gui As New GuiRun()
+                    gui.StartMain(Sub() Gx.Startup.Main({}), Function() Gx.Common.Forms.Main,
+                                  Function(f)
+                                      m = DirectCast(f, Gx.Forms.Main)
+                                      shown = {m.lvwSections.Items.Count, m.ActiveSection, m.cboProject_Layers_Quality.Items.Count,
+                                               m.cboForeground_Highlight_Properties_GradientDirection.Items.Count,
+                                               String.Join(",", m.lvwBackground_Scanlines_List.Items.Cast(Of ListViewItem).Select(Function(i) i.Text)),
+                                               String.Join(",", m.ctxProject_Settings_Presets.Items.Cast(Of ToolStripItem).Select(Function(i) i.Text)),
+                                               Gx.Common.Forms.Preview.Visible, Gx.Common.Forms.Preview.picImage.Image.Size, m.tmrCheckForUpdate.Enabled}
+                                      Return True
+                                  End Function)
+                End Using
             Finally
-                run.Dispose()
+                If madeFonts Then Directory.Delete(fonts, True)
             End Try
-            Assert.True(timersStopped)
-            Dim saved = File.ReadAllText(Path.Combine(run.App.Locations.Path.ApplicationData, "Settings.jso"))
-            Assert.Contains("""CheckForUpdateFrequency"": 3", saved)
+            Assert.Equal(New Object() {10, SectionFlags.Information_License, 3, 4, "<none>,Light", "Userbar,Banner,Badges,Buttons", True, New Size(350, 19), True}, shown)
+            Assert.False(m.tmrCheckForUpdate.Enabled OrElse m.tmrRegisteredPluginVersionCheck.Enabled)
+            Assert.Contains("""CheckForUpdateFrequency"": 3", File.ReadAllText(Path.Combine(data, "Settings.jso")))
+            Assert.Contains("""LaunchCount"": 1", File.ReadAllText(Path.Combine(data, "Framework.jso")))
         End Sub
 
         <Fact>
@@ -112,10 +121,10 @@ Namespace Glassix
                 Assert.Equal({"Load Project...", "Save Project", "Save Project As..."}, m.ctxMenu.Items.OfType(Of ToolStripMenuItem).Select(Function(i) i.Text))
                 m.ctxMenu.Close()
 
-                ' The update server can't be reached from the tests: the Updater says so.
+                GlassixRun.Serve("http://vellaza.com/glassix?view=version", "9.9" & vbLf & "Sharper bars.")
                 run.Expect(Sub(f) f.DialogResult = DialogResult.OK)
                 GlassixRun.ClickLink(m.labInformation_About_CheckForUpdate)
-                Assert.StartsWith("Check for Update", run.Messages.Single())
+                Assert.StartsWith("Check for Update: Glassix 9.9 is available", run.Messages.Single())
             End Using
         End Sub
 
@@ -420,7 +429,9 @@ Namespace Glassix
                 End Using
 
                 p.ctxSave_ToClipboard.PerformClick()
-                Assert.True(p.SaveToClipboard())
+                ' Mono reads no image back from the X clipboard: its X11 driver holds the one it put there.
+                Dim clipboard = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11").GetField("Clipboard", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+                Assert.Equal(New Size(120, 19), DirectCast(clipboard.GetType().GetMethod("GetImage").Invoke(clipboard, Nothing), Image).Size)
             End Using
         End Sub
 
@@ -473,7 +484,7 @@ Namespace Glassix
 
         <Fact>
         Public Sub J16_UpdateTimerAsksOnFirstLaunchChecksWhenDueAndThePluginTimerKeepsTheWindow()
-            Using run As New GlassixRun(Sub(r) r.App.Statistics.LaunchCount = 0)
+            Using run As New GlassixRun(launchCount:=0)
                 run.Expect(Sub(f) GlassixRun.Click(f, "No"))
                 Assert.True(GlassixRun.WaitFor(Function() Not run.Settings.Startup.CheckForUpdate))
                 Assert.Contains("first time", run.Messages.Single())

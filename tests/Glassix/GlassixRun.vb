@@ -11,52 +11,39 @@ Namespace Glassix
     ''' <summary>
     ''' Starts Glassix the way Startup.Main does (App, plugin host, settings, locations, About data,
     ''' main form registered and shown) with its application data in a temporary folder, where two
-    ''' scanline PNGs made for the purpose are put first. Modal windows are handed to the answers a
-    ''' test queued; one nobody expected is recorded and cancelled, so a test fails instead of hanging.
+    ''' scanline PNGs made for the purpose are put first.
     ''' </summary>
     Friend NotInheritable Class GlassixRun
         Inherits GuiRun
-        Implements IDisposable
 
         Friend ReadOnly App As App
         Friend ReadOnly Main As Gx.Forms.Main
         Friend ReadOnly DataFolder As String
-        ''' <summary>Caption (and message text) of each modal window answered, in order.</summary>
-        Friend ReadOnly Messages As New List(Of String)
-        Private ReadOnly _answers As New Queue(Of Action(Of Form))
-        Private ReadOnly _answered As New HashSet(Of Form)
-        Private ReadOnly _timer As New Timer With {.Interval = 50}
 
         ''' <summary>
-        ''' Unless configure says otherwise, the user launched Glassix before and checked for updates
-        ''' today, so the update timer asks nothing.
+        ''' Glassix was launched launchCount times before and, unless configure says otherwise,
+        ''' checked for updates today, so the update timer asks nothing.
         ''' </summary>
-        Friend Sub New(Optional ByVal configure As Action(Of GlassixRun) = Nothing, Optional ByVal settingsJson As String = Nothing)
+        Friend Sub New(Optional ByVal configure As Action(Of GlassixRun) = Nothing, Optional ByVal launchCount As Integer = 1)
             DataFolder = NewFolder()
             Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", DataFolder)
-            If settingsJson IsNot Nothing Then
-                Directory.CreateDirectory(Path.Combine(DataFolder, "Glassix"))
-                File.WriteAllText(Path.Combine(DataFolder, "Glassix", "Settings.jso"), settingsJson)
-            End If
-            AddHandler _timer.Tick, AddressOf Answer
-            _timer.Start()
-
+            Directory.CreateDirectory(Path.Combine(DataFolder, "Glassix"))
+            File.WriteAllText(Path.Combine(DataFolder, "Glassix", "Framework.jso"), "{""LaunchCount"":" & launchCount & "}")
             App = New App("Glassix", "GARVIRIO_GLASSIX", New String() {}, Nothing, Nothing, Nothing, Nothing, Nothing)
             Assert.StartsWith(DataFolder, App.Locations.Path.ApplicationData)
             ' Under the test host the program's folder is where Glassix.exe and its Fonts folder lie.
             App.Locations.Path.Application = AppDomain.CurrentDomain.BaseDirectory
-            SetShared("_app", App)
+            SetShared(GetType(Gx.Startup), "_app", App)
             App.Settings.Application.EnablePlugins = ApplicationSettings.PluginModes.VellaZaSuiteOnly
             Gx.Common.Plugins._host = New Gx.Plugin.PluginHost(App)
-            SetShared("_appSettings", App.Initialize(Of Gx.Types.Settings)(Gx.Common.Plugins.Host))
-            CallShared("Setup_Locations")
-            CallShared("Setup_About")
+            SetShared(GetType(Gx.Startup), "_appSettings", App.Initialize(Of Gx.Types.Settings)(Gx.Common.Plugins.Host))
+            CallShared(GetType(Gx.Startup), "Setup_Locations")
+            CallShared(GetType(Gx.Startup), "Setup_About")
 
             Dim scanlines = App.Locations.Path.Custom("AppData-Data-Graphics-Scanlines")
             Directory.CreateDirectory(scanlines)
             SavePng(Path.Combine(scanlines, "Shadow Mask_Light.png"), 1, 2, Sub(b) b.SetPixel(0, 0, Color.Black))
             SavePng(Path.Combine(scanlines, "Lines_Thin.png"), 2, 1, Sub(b) b.SetPixel(0, 0, Color.Blue))
-            App.Statistics.LaunchCount = 1
             Settings.Advanced.LastCheckedForUpdate = Date.Now
             If configure IsNot Nothing Then configure(Me)
 
@@ -109,24 +96,14 @@ Namespace Glassix
             Return Doc.Layers.OfType(Of T)().Single()
         End Function
 
-        ''' <summary>The next modal window goes to action.</summary>
-        Friend Sub Expect(ByVal action As Action(Of Form))
-            _answers.Enqueue(action)
-        End Sub
-
         ''' <summary>
         ''' Presses a file dialog's Open/Save button, once its loop runs again, with the file name the
-        ''' test put in the dialog beforehand.
+        ''' test put in the dialog beforehand. It waits first for Mono's dialog to make the thumbnails
+        ''' of the pictures in its folder: closed while it makes them, the dialog deadlocks.
         ''' </summary>
         Friend Shared Sub Accept(ByVal dialog As Form)
             WaitFor(Function() False, 0.5)
             dialog.BeginInvoke(New MethodInvoker(AddressOf DirectCast(dialog.AcceptButton, Button).PerformClick))
-        End Sub
-
-        Friend Shared Sub Click(ByVal box As Form, ByVal text As String)
-            Dim buttons As New List(Of Control)
-            AllControls(box, buttons)
-            buttons.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = text).PerformClick()
         End Sub
 
         ''' <summary>What the colour dialog behind a swatch does once the user picks a colour.</summary>
@@ -147,55 +124,17 @@ Namespace Glassix
             End Using
         End Sub
 
-        Private Shared Sub AllControls(ByVal parent As Control, ByVal list As List(Of Control))
-            For Each c As Control In parent.Controls
-                list.Add(c)
-                AllControls(c, list)
-            Next
-        End Sub
-
-        Private Shared Sub SetShared(ByVal name As String, ByVal value As Object)
-            GetType(Gx.Startup).GetField(name, Flags).SetValue(Nothing, value)
-        End Sub
-
-        Private Shared Sub CallShared(ByVal name As String)
-            GetType(Gx.Startup).GetMethod(name, Flags).Invoke(Nothing, Nothing)
-        End Sub
-
-        Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
-            For Each form In Application.OpenForms.Cast(Of Form).ToArray()
-                If Not form.Visible OrElse Not form.Modal OrElse Not _answered.Add(form) Then Continue For
-                Dim text = TryCast(form.GetType().GetField("msgbox_text", Flags)?.GetValue(form), String)
-                If _answers.Count > 0 Then
-                    Messages.Add(form.Text & If(text Is Nothing, "", ": " & text))
-                    Try
-                        _answers.Dequeue().Invoke(form)
-                    Catch ex As Exception
-                        Messages.Add("UNEXPECTED error answering " & form.Text & ": " & ex.ToString())
-                        form.DialogResult = DialogResult.Cancel
-                    End Try
-                Else
-                    Messages.Add("UNEXPECTED " & form.Text & If(text Is Nothing, "", ": " & text))
-                    form.DialogResult = DialogResult.Cancel
-                End If
-                Return
-            Next
-        End Sub
-
         ''' <summary>Closes the main window as the user does and ends as Startup.Main does.</summary>
-        Public Sub Dispose() Implements IDisposable.Dispose
+        Public Overrides Sub Dispose()
             If Not Main.IsDisposed Then Main.Close()
             Pump()
             If Gx.Common.Forms._preview IsNot Nothing Then
                 Gx.Common.Forms._preview.Dispose()
                 Gx.Common.Forms._preview = Nothing
             End If
-            _timer.Stop()
-            RemoveHandler _timer.Tick, AddressOf Answer
             Gx.Common.Plugins.Dispose()
             App.Dispose()
-            Dim unexpected = Messages.Where(Function(m) m.StartsWith("UNEXPECTED")).ToArray()
-            Assert.True(unexpected.Length = 0, String.Join(" / ", unexpected))
+            MyBase.Dispose()
         End Sub
 
     End Class

@@ -3,8 +3,6 @@ Imports VellaZa.Suite.Core.AppFramework.Plugins
 Imports VellaZa.Suite.Core.AppFramework.Settings
 Imports Serializer = VellaZa.Suite.FileSystem.IO.File.Serializer
 
-<Assembly: System.Runtime.CompilerServices.InternalsVisibleTo("Tests")>
-
 Namespace AppFramework
 
     ''' <summary>
