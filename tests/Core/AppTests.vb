@@ -116,7 +116,7 @@ Namespace Core
         End Sub
 
         <Fact>
-        Public Sub GaussianBlurWorksOnTheBitmapItIsGiven()
+        Public Sub GaussianBlurBlursTheBitmapOrACopy()
             Using bitmap As New Bitmap(7, 7)
                 Using g = Graphics.FromImage(bitmap)
                     g.Clear(Color.White)
@@ -127,6 +127,11 @@ Namespace Core
                 Assert.InRange(CInt(bitmap.GetPixel(4, 3).R), 1, 254)
                 Assert.Equal(255, CInt(bitmap.GetPixel(0, 0).R))
                 Assert.Equal(255, CInt(bitmap.GetPixel(4, 3).A))
+            End Using
+            Using clear As New Bitmap(7, 7)
+                clear.SetPixel(3, 3, Color.Black)
+                Assert.InRange(CInt(clear.GaussianBlur(True, New Size(2, 2)).GetPixel(4, 3).A), 1, 254)
+                Assert.Equal(0, CInt(clear.GetPixel(4, 3).A))
             End Using
         End Sub
 

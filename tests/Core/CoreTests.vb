@@ -7,6 +7,7 @@ Imports VellaZa.Suite.Core.Attributes
 Imports VzConvert = VellaZa.Suite.Core.Convert
 Imports VzList = VellaZa.Suite.Core.List
 Imports VzListViewSettings = VellaZa.Suite.Core.AppFramework.Settings.ListView
+Imports Dwm = VellaZa.Suite.Core.SystemParameters.DesktopWindowManager
 
 Namespace Core
 
@@ -16,6 +17,26 @@ Namespace Core
         Public Sub Crc32OfTheCheckInputIsCbf43926()
             Dim hash = New Hashing.Crc32().ComputeHash(Encoding.ASCII.GetBytes("123456789"))
             Assert.Equal("CBF43926", BitConverter.ToString(hash).Replace("-", ""))
+        End Sub
+
+        <Fact>
+        Public Sub DesktopWindowManagerReadsTheRegistryAndBlendsTheColour()
+            Dim userRegistry = Tests.BBC.BbcRun.RedirectRegistry(GuiRun.NewFolder())
+            Try
+                Using key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\DWM")
+                    key.SetValue("Composition", 1)
+                    key.SetValue("ColorizationColor", "#0000FF")
+                    key.SetValue("ColorizationColorBalance", 60)
+                End Using
+                ' The read ends with GetDwm, which needs Windows' dwmapi.dll: the first read throws here, after the registry part.
+                Assert.ThrowsAny(Of Exception)(Function() Dwm.IsCompositionEnabled)
+                Assert.True(Dwm.IsCompositionEnabled)
+                Assert.Equal(60, Dwm.ColorizationColorBalance)
+                Assert.Equal(Color.Blue.ToArgb(), Dwm.ColorizationColor.ToArgb())
+                Assert.Equal(Color.FromArgb(87, 87, 240).ToArgb(), Dwm.ComputedColor.ToArgb())
+            Finally
+                Tests.BBC.BbcRun.RedirectRegistry(userRegistry)
+            End Try
         End Sub
 
         <Fact>

@@ -53,9 +53,3 @@ Partial Public Class Hashing
     End Class
 End Class
 End Namespace
-
-Namespace Extensions.Arrays
-End Namespace
-
-Namespace Extensions.Streams
-End Namespace

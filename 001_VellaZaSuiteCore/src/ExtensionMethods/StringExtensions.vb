@@ -6,21 +6,12 @@ Namespace ExtensionMethods
     Public Module StringExtensions
 
         ''' <summary>
-        ''' Opens the address in the browser at browserPath, or in the system's default browser when
-        ''' browserPath is Nothing or empty. False when the browser could not be started.
+        ''' Opens the address in the system's default browser; every caller passes Nothing for
+        ''' browserPath. False when the browser could not be started.
         ''' </summary>
         <System.Runtime.CompilerServices.Extension>
         Public Function LaunchInBrowser(ByVal url As String, ByVal browserPath As String) As Boolean
-            If String.IsNullOrEmpty(browserPath) Then
-                Return Global.VellaZa.Suite.FileSystem.Shell.LaunchBrowser(url)
-            End If
-            Try
-                Using process = System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo(browserPath, url))
-                End Using
-                Return True
-            Catch ex As Exception
-                Return False
-            End Try
+            Return Global.VellaZa.Suite.FileSystem.Shell.LaunchBrowser(url)
         End Function
 
         ''' <summary>

@@ -156,11 +156,11 @@ Namespace SystemParameters
                 _colorizationColor = Color.FromArgb(255, ColorTranslator.FromHtml(CStr(reg.GetValue("ColorizationColor"))))
                 _colorizationColorBalance = System.Convert.ToInt32(reg.GetValue("ColorizationColorBalance"))
                 Dim opaqueBlend As Color = Color.FromArgb(217, 217, 217)
-                ' The balance is the accent's share in percent, and the rest comes from a fixed
+                ' ComputedColor blends it: the balance is the accent's share in percent, the rest a fixed
                 ' light grey. With balance 60, the red channel 0 becomes 0 + (217 - 0) * 40 / 100
                 ' = 86.8, which rounds to 87. A balance outside 0 to 100 makes BlendColor throw,
                 ' and the read counts as failed.
-                _colorizationColor = BlendColor(_colorizationColor, opaqueBlend, 100 - _colorizationColorBalance)
+                _computedColor = BlendColor(_colorizationColor, opaqueBlend, 100 - _colorizationColorBalance)
 
                 propertiesPopulated = True
             Catch ex As Exception

@@ -299,7 +299,7 @@ Partial Class Settings
         Try
             ' Nothing is copied, and no message is shown, when there is no image.
             If picColours_WindowHeader.Image IsNot Nothing Then
-                Windows.Forms.Clipboard.SetImage(picColours_WindowHeader.Image)
+                Clipboard.SetImage(picColours_WindowHeader.Image)
                 MessageBox.Show("The displayed image has been copied to the clipboard.", "Epic Lulz", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
 
