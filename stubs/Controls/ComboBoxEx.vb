@@ -107,12 +107,6 @@ Namespace VellaZa.Suite.Controls
                 End Get
             End Property
 
-            Default Public ReadOnly Property Item(ByVal index As Integer) As ComboBoxExBaseItem
-                Get
-                    Return DirectCast(_owner.BaseItems(index), ComboBoxExBaseItem)
-                End Get
-            End Property
-
             Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
                 Return _owner.BaseItems.GetEnumerator()
             End Function

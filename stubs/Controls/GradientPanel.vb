@@ -1,6 +1,6 @@
 ' Stand-in for the maker's VellaZa.Suite.Controls library (not in this repository): GradientPanel, a
 ' panel that paints a linear gradient (StartColor to EndColor, or through MiddleColor with the Vertical
-' PanelStyle), its borders, an image, a watermark and a title.
+' PanelStyle), its borders, an image and a watermark.
 Imports System.Drawing
 Imports System.Drawing.Drawing2D
 Imports System.Windows.Forms
@@ -23,9 +23,6 @@ Namespace VellaZa.Suite.Controls
             SingleDash = 64
             Single3D = 128
             DoubleSolid = 256
-            SingleRaised = 512
-            SingleSunken = 1024
-            DoubleRaised = 2048
             LowlightBottomLeft = 4096
             HighlightTopRight = 8192
         End Enum
@@ -56,7 +53,6 @@ Namespace VellaZa.Suite.Controls
         Private _image As Image
         Private _watermark As Image
         Private _watermarkAlignment As ImageAlignmentFlag = ImageAlignmentFlag.MiddleRight
-        Private _title As String = ""
         Private _titleColor As Color = SystemColors.ControlText
         Private _titleFont As Font = New Font("Arial", 12.0F, FontStyle.Bold)
         Private _highlightBottom As Integer
@@ -215,17 +211,6 @@ Namespace VellaZa.Suite.Controls
             End Set
         End Property
 
-        ''' <summary>A title drawn at the top left (after the image).</summary>
-        Public Property Title As String
-            Get
-                Return _title
-            End Get
-            Set(ByVal value As String)
-                _title = value
-                Me.Invalidate()
-            End Set
-        End Property
-
         Public Property TitleColor As Color
             Get
                 Return _titleColor
@@ -285,13 +270,8 @@ Namespace VellaZa.Suite.Controls
                 g.DrawImage(_watermark, r.Width - _watermark.Width - 2, (r.Height - _watermark.Height) \ 2, _watermark.Width, _watermark.Height)
             End If
 
-            Dim textLeft As Integer = 4
             If _image IsNot Nothing Then
                 g.DrawImage(_image, 4, (r.Height - _image.Height) \ 2, _image.Width, _image.Height)
-                textLeft += _image.Width + 4
-            End If
-            If Not String.IsNullOrEmpty(_title) Then
-                TextRenderer.DrawText(g, _title, _titleFont, New Point(textLeft, 4), _titleColor)
             End If
 
             Me.PaintBorders(g, r)
@@ -315,9 +295,6 @@ Namespace VellaZa.Suite.Controls
             If (_borderStyle And BorderFlags.SingleDash) <> 0 Then ControlPaint.DrawBorder(g, r, _borderColor, ButtonBorderStyle.Dashed)
             If (_borderStyle And BorderFlags.Single3D) <> 0 Then ControlPaint.DrawBorder3D(g, r, Border3DStyle.Etched)
             If (_borderStyle And BorderFlags.Sunken) <> 0 Then ControlPaint.DrawBorder3D(g, r, Border3DStyle.Sunken)
-            If (_borderStyle And BorderFlags.SingleSunken) <> 0 Then ControlPaint.DrawBorder3D(g, r, Border3DStyle.SunkenOuter)
-            If (_borderStyle And BorderFlags.SingleRaised) <> 0 Then ControlPaint.DrawBorder3D(g, r, Border3DStyle.RaisedInner)
-            If (_borderStyle And BorderFlags.DoubleRaised) <> 0 Then ControlPaint.DrawBorder3D(g, r, Border3DStyle.Raised)
             If (_borderStyle And BorderFlags.HighlightTopRight) <> 0 Then
                 Using pen As New Pen(_borderHighlight)
                     g.DrawLine(pen, 0, 0, right, 0)

@@ -27,7 +27,6 @@ Namespace VellaZa.Suite.Controls
         End Class
 
         Private _alternateLineColor As Color = Color.Empty
-        Private _groupState As ListViewGroupState = ListViewGroupState.HeaderExpanded
 
         ''' <summary>Back colour given to every second row when set (applied to the rows present).</summary>
         Public Property AlternateLineColor As Color
@@ -44,17 +43,10 @@ Namespace VellaZa.Suite.Controls
         End Property
 
         ''' <summary>
-        ''' The state last asked of the group headers. Windows Forms on .NET Framework and Mono draw group
-        ''' headers without a collapse button, so the state is only kept.
+        ''' Windows Forms on .NET Framework and Mono draw group headers without a collapse button, so the
+        ''' state asked of the group headers is not used.
         ''' </summary>
-        Public ReadOnly Property GroupState As ListViewGroupState
-            Get
-                Return _groupState
-            End Get
-        End Property
-
         Public Sub SetGroupState(ByVal state As ListViewGroupState)
-            _groupState = state
         End Sub
 
         ''' <summary>The group whose header is name, added first if there is none.</summary>

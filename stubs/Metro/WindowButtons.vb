@@ -8,10 +8,7 @@ Namespace VellaZa.Suite.Metro.Forms.Controls.WindowButtons
 
     ''' <summary>A corner of a window button, for placing a menu next to it.</summary>
     Public Enum ButtonLocations
-        TopLeft
-        TopRight
         BottomLeft
-        BottomRight
     End Enum
 
     ''' <summary>A flat button of the window-button strip; raises Clicked when clicked while enabled.</summary>
@@ -58,12 +55,7 @@ Namespace VellaZa.Suite.Metro.Forms.Controls.WindowButtons
         Public Function GetButtonPoint(ByVal location As ButtonLocations, ByVal offsetX As Integer, ByVal offsetY As Integer, ByVal offsetWidth As Integer, ByVal offsetHeight As Integer) As Point
             Dim r As Rectangle = Me.RectangleToScreen(Me.ClientRectangle)
             r = New Rectangle(r.X + offsetX, r.Y + offsetY, r.Width + offsetWidth, r.Height + offsetHeight)
-            Select Case location
-                Case ButtonLocations.TopLeft : Return New Point(r.Left, r.Top)
-                Case ButtonLocations.TopRight : Return New Point(r.Right, r.Top)
-                Case ButtonLocations.BottomRight : Return New Point(r.Right, r.Bottom)
-                Case Else : Return New Point(r.Left, r.Bottom)
-            End Select
+            Return New Point(r.Left, r.Bottom)
         End Function
 
         Protected Overrides Sub OnClick(ByVal e As EventArgs)

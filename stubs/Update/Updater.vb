@@ -58,7 +58,7 @@ Namespace VellaZa.Update
         ''' Compares two versions made of dot-separated numbers ("0.90", "1.0.", "1.2.3"), part by
         ''' part with missing parts as 0. Below 0 when a is older, 0 when equal, above 0 when newer.
         ''' </summary>
-        Public Shared Function CompareVersions(ByVal a As String, ByVal b As String) As Integer
+        Private Shared Function CompareVersions(ByVal a As String, ByVal b As String) As Integer
             Dim partsA = VersionParts(a), partsB = VersionParts(b)
             For i = 0 To Math.Max(partsA.Count, partsB.Count) - 1
                 Dim x = If(i < partsA.Count, partsA(i), 0L), y = If(i < partsB.Count, partsB(i), 0L)
