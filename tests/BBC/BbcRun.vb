@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports System.ServiceModel.Syndication
 Imports VellaZa.Suite.Core.AppFramework
 Imports BbcCommon = BBC.Common

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports VellaZa.Suite.Core.AppFramework
 Imports VellaZa.Suite.Core.AppFramework.Settings
 Imports VellaZa.Suite.Controls
