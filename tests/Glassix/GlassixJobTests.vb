@@ -114,7 +114,19 @@ Namespace Glassix
                 Assert.Equal("CPU: x86", m.labInformation_About_Cpu.Text)
                 Assert.Contains("2017", m.labInformation_About_ReleaseDate.Text)
                 Assert.Equal(Application.ProductVersion.Substring(0, 4), m.labInformation_About_Version.Text)
-                Assert.Equal("http://suite-vendor.example/products/glassix/documentation/", run.App.Locations.Web.Custom("Documentation"))
+
+                ' The documentation link hands its address to xdg-open: here a script first on PATH that writes it down.
+                Dim bin = GlassixRun.NewFolder(), opened = Path.Combine(bin, "opened"), searchPath = Environment.GetEnvironmentVariable("PATH")
+                File.WriteAllText(Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > """ & opened & ".part"" && mv """ & opened & ".part"" """ & opened & """" & vbLf)
+                Process.Start("chmod", "+x " & Path.Combine(bin, "xdg-open")).WaitForExit()
+                Environment.SetEnvironmentVariable("PATH", bin & ":" & searchPath)
+                Try
+                    GlassixRun.ClickLink(m.lnkInformation_About_Documentation)
+                    Assert.True(GlassixRun.WaitFor(Function() File.Exists(opened)))
+                Finally
+                    Environment.SetEnvironmentVariable("PATH", searchPath)
+                End Try
+                Assert.Equal("http://suite-vendor.example/products/glassix/documentation/" & vbLf, File.ReadAllText(opened))
 
                 GlassixRun.Raise(GlassixRun.Member(m, "menuWindowButton"), "OnClick", EventArgs.Empty)
                 Assert.True(GlassixRun.WaitFor(Function() m.ctxMenu.Visible))
@@ -343,14 +355,20 @@ Namespace Glassix
                 Assert.Contains("\red255\green0\blue0", item.TextRTF)
                 Assert.Contains(Enumerable.Range(40, 30).SelectMany(Function(x) Enumerable.Range(0, 19).Select(Function(y) run.Pixel(x, y))), AddressOf IsRed)
 
+                ' Opened again, the caret put after the text as a click there puts it: the formatter stays, with both swatches red.
+                Dim seen As Object() = Nothing
                 run.Expect(Sub(f)
                                Dim tf = DirectCast(f, Gx.Forms.TextFormatter)
+                               tf.rtbText.SelectionStart = tf.rtbText.TextLength
+                               GlassixRun.Pump()
+                               seen = {tf.Visible, tf.labGradient_Start.SwatchColor.ToArgb(), tf.labGradient_End.SwatchColor.ToArgb(), tf.rtbText.SelectionStart = tf.rtbText.TextLength}
                                tf.radMode_Outline.Checked = True
                                GlassixRun.Pick(tf.labGradient_Start, Color.Blue)
                                GlassixRun.Pick(tf.labGradient_End, Color.Lime)
                                GlassixRun.Click(f, "Cancel")
                            End Sub)
                 m.cmdText_Items_Properties_Basic_ColourEditor.PerformClick()
+                Assert.Equal({True, Color.Red.ToArgb(), Color.Red.ToArgb(), True}, seen)
                 Assert.DoesNotContain("\red0\green0\blue255", item.TextRTF)
 
                 m.cmdText_Items_List_Remove.PerformClick()

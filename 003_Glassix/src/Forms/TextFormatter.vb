@@ -254,17 +254,17 @@ Class TextFormatter
         If rtbText.TextLength = 0 Then Exit Sub
 
         userFired = False
-        'look at existing selection as a starting point (kept within the text: Mono's SelectAll selects one past its end).
+        'look at existing selection as a starting point; it and the colour samples are kept within the text (under Mono, SelectAll selects one past its end and a caret after the text has no colour).
         Dim selPos As Integer = If(rtbText.TextLength > 0, rtbText.SelectionStart, 0)
         Dim selLen As Integer = If(rtbText.TextLength > 0, Math.Min(rtbText.SelectionLength, rtbText.TextLength - selPos), rtbText.TextLength)
 
         'get the start color of the selection
-        rtbText.Select(selPos, 1)
+        rtbText.Select(Math.Min(selPos, rtbText.TextLength - 1), 1)
         ' Only the text colour is sampled, whichever mode is selected.
         Dim startCol As Color = rtbText.SelectionColor
 
         'get the end color in the selection
-        rtbText.Select(Math.Max(selPos, selPos + selLen - 1), 1)
+        rtbText.Select(Math.Min(Math.Max(selPos, selPos + selLen - 1), rtbText.TextLength - 1), 1)
         Dim endCol As Color = rtbText.SelectionColor
 
         'restore the user selection - assume whether we set it or not.
