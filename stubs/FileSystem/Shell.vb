@@ -1,5 +1,5 @@
 ' Stand-in for the maker's VellaZa.Suite.FileSystem library (not in this repository): Shell, which
-' hands an address or a file to the system's handler (xdg-open under Mono on Linux).
+' hands an address or a file to the system's handler (xdg-open on Unix).
 Namespace VellaZa.Suite.FileSystem
 
     Public NotInheritable Class Shell
@@ -16,8 +16,12 @@ Namespace VellaZa.Suite.FileSystem
         ''' False when that fails.
         ''' </summary>
         Public Shared Function Launch(ByVal target As String) As Boolean
+            ' Mono's shell execute runs no handler for an address, so on Unix xdg-open gets the target.
+            Dim info = If(System.Environment.OSVersion.Platform = System.PlatformID.Unix,
+                          New System.Diagnostics.ProcessStartInfo("xdg-open", """" & target & """"),
+                          New System.Diagnostics.ProcessStartInfo(target) With {.UseShellExecute = True})
             Try
-                Using process = System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo(target) With {.UseShellExecute = True})
+                Using process = System.Diagnostics.Process.Start(info)
                 End Using
                 Return True
             Catch ex As Exception
