@@ -355,13 +355,15 @@ Namespace Glassix
                 Assert.Contains("\red255\green0\blue0", item.TextRTF)
                 Assert.Contains(Enumerable.Range(40, 30).SelectMany(Function(x) Enumerable.Range(0, 19).Select(Function(y) run.Pixel(x, y))), AddressOf IsRed)
 
-                ' Opened again, the caret put after the text as a click there puts it: the formatter stays, with both swatches red.
-                Dim seen As Object() = Nothing
+                ' Opened again, the caret put after the text as a click there puts it: the formatter stays, with both swatches red, and a solid colour recolours the whole text.
+                Dim seen As Object() = Nothing, recoloured As Boolean() = Nothing
                 run.Expect(Sub(f)
                                Dim tf = DirectCast(f, Gx.Forms.TextFormatter)
                                tf.rtbText.SelectionStart = tf.rtbText.TextLength
                                GlassixRun.Pump()
                                seen = {tf.Visible, tf.labGradient_Start.SwatchColor.ToArgb(), tf.labGradient_End.SwatchColor.ToArgb(), tf.rtbText.SelectionStart = tf.rtbText.TextLength}
+                               GlassixRun.Pick(tf.labSolid_Colour, Color.Blue)
+                               recoloured = {tf.rtbText.Rtf.Contains("\red0\green0\blue255"), tf.rtbText.Rtf.Contains("\red255\green0\blue0")}
                                tf.radMode_Outline.Checked = True
                                GlassixRun.Pick(tf.labGradient_Start, Color.Blue)
                                GlassixRun.Pick(tf.labGradient_End, Color.Lime)
@@ -369,6 +371,7 @@ Namespace Glassix
                            End Sub)
                 m.cmdText_Items_Properties_Basic_ColourEditor.PerformClick()
                 Assert.Equal({True, Color.Red.ToArgb(), Color.Red.ToArgb(), True}, seen)
+                Assert.Equal({True, False}, recoloured)
                 Assert.DoesNotContain("\red0\green0\blue255", item.TextRTF)
 
                 m.cmdText_Items_List_Remove.PerformClick()

@@ -61,7 +61,7 @@ Class TextFormatter
         Me.TextItem = _textItem
         ' Selecting everything makes the swatches show the colours of the first and last
         ' characters of the whole text.
-        rtbText.SelectAll()
+        rtbText.Select(0, rtbText.TextLength)
         SetGradientColours()
         rtbText.DeselectAll()
 
@@ -85,7 +85,7 @@ Class TextFormatter
 
     Private Sub labSolid_Colour_ColorSelected(sender As Object, e As ColorPickerContainer.ColorSelectedEventArgs) Handles labSolid_Colour.ColorSelected
         ' With nothing selected, the colour applies to the entire text.
-        If rtbText.SelectionLength = 0 Then rtbText.SelectAll()
+        If rtbText.SelectionLength = 0 Then rtbText.Select(0, rtbText.TextLength)
 
         If radMode_Text.Checked Then
             rtbText.SelectionColor = e.NewColor
@@ -102,7 +102,7 @@ Class TextFormatter
     ''' A hover preview recolours the text directly but leaves the gradient swatches unchanged.
     ''' </summary>
     Private Sub labSolid_Colour_ColorHover(sender As Object, e As ColorPickerContainer.ColorHoverEventArgs) Handles labSolid_Colour.ColorHover
-        If rtbText.SelectionLength = 0 Then rtbText.SelectAll()
+        If rtbText.SelectionLength = 0 Then rtbText.Select(0, rtbText.TextLength)
 
         If radMode_Text.Checked Then
             rtbText.SelectionColor = e.Color
@@ -254,7 +254,7 @@ Class TextFormatter
         If rtbText.TextLength = 0 Then Exit Sub
 
         userFired = False
-        'look at existing selection as a starting point; it and the colour samples are kept within the text (under Mono, SelectAll selects one past its end and a caret after the text has no colour).
+        'look at existing selection as a starting point; it and the colour samples are kept within the text (a caret after the text has no colour).
         Dim selPos As Integer = If(rtbText.TextLength > 0, rtbText.SelectionStart, 0)
         Dim selLen As Integer = If(rtbText.TextLength > 0, Math.Min(rtbText.SelectionLength, rtbText.TextLength - selPos), rtbText.TextLength)
 
