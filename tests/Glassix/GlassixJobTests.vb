@@ -374,6 +374,23 @@ Namespace Glassix
                 Assert.Equal({True, False}, recoloured)
                 Assert.DoesNotContain("\red0\green0\blue255", item.TextRTF)
 
+                ' Three more trips, each a gradient and Use: the line feeds after the text do not pile up, and the last gradient (yellow to green) is applied.
+                Dim endings As New List(Of Boolean), first As Color
+                For Each c In {Color.Blue, Color.Red, Color.Yellow}
+                    run.Expect(Sub(f)
+                                   Dim tf = DirectCast(f, Gx.Forms.TextFormatter)
+                                   endings.Add(tf.rtbText.Text.EndsWith(vbLf & vbLf))
+                                   GlassixRun.Pick(tf.labGradient_Start, c)
+                                   GlassixRun.Pick(tf.labGradient_End, Color.Lime)
+                                   tf.rtbText.Select(0, 1)
+                                   first = tf.rtbText.SelectionColor
+                                   GlassixRun.Click(f, "Use")
+                               End Sub)
+                    m.cmdText_Items_Properties_Basic_ColourEditor.PerformClick()
+                Next
+                Assert.Equal({False, False, False}, endings)
+                Assert.True(first.R > 200 AndAlso first.G > 200 AndAlso first.B < 50, first.ToString())
+
                 m.cmdText_Items_List_Remove.PerformClick()
                 Assert.Equal(1, items.Count)
             End Using

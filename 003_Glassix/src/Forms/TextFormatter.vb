@@ -180,8 +180,10 @@ Class TextFormatter
 
     Private Sub graFooter_OkayClicked(sender As Object, e As VellaZa.Suite.Metro.Forms.Controls.MetroFooter.OkayClickedEventArgs) Handles graFooter.OkayClicked
         ' Both the plain text and the formatted RTF are stored, so each stays consistent with the
-        ' other.
+        ' other: the line feeds after the text leave the box before its RTF is read.
         Me.TextItem.Text = rtbText.Text.TrimEnd(ControlChars.Lf)
+        rtbText.Select(Me.TextItem.Text.Length, rtbText.TextLength - Me.TextItem.Text.Length)
+        rtbText.SelectedText = ""
         Me.TextItem.TextRTF = rtbText.Rtf
         Me.DialogResult = DialogResult.OK
     End Sub
