@@ -111,6 +111,12 @@ Namespace Media
                 Assert.Equal(Color.Red.ToArgb(), grown.GetPixel(17, 8).ToArgb())
             End Using
             Assert.Null(Drawing2D.LoadImage(Path.Combine(_folder, "missing.png")))
+            ' A GIF loads with an indexed pixel format and is still scaled.
+            Dim gif = Path.Combine(_folder, "small.gif")
+            Filled(10, 5, Color.Red).Save(gif, Imaging.ImageFormat.Gif)
+            Using grownGif = CType(Drawing2D.LoadImage(gif, 20, 20), Bitmap)
+                Assert.InRange(CInt(grownGif.GetPixel(17, 8).R), 240, 255)
+            End Using
 
             Assert.True(Drawing2D.CreateThumbnailToDisk(small, Path.Combine(_folder, "thumb.png"), 20, 20, Drawing2D.ThumbnailFormat.png, 90, False, False))
             Using thumb As New Bitmap(Path.Combine(_folder, "thumb.png"))

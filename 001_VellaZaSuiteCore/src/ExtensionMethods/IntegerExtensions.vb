@@ -5,9 +5,10 @@ Namespace ExtensionMethods
 
     Public Module IntegerExtensions
 
-        Public Function ToBoolean(ByVal aInteger As Boolean) As Boolean
-            ' True becomes -1, then True again, so the result always equals the input.
-            Return CBool(CInt(aInteger))
+        <System.Runtime.CompilerServices.Extension>
+        Public Function ToBoolean(ByVal aInteger As Integer) As Boolean
+            ' Any nonzero integer is True.
+            Return CBool(aInteger)
         End Function
 
     End Module

@@ -65,6 +65,7 @@ Public Class Drawing2D
         g1.DrawImage(img, 0, 0)
         g1.Dispose()
         g2.Dispose()
+        img.Dispose()
         Return image
     End Function
 #End Region ' Colours
@@ -143,6 +144,7 @@ Public Class Drawing2D
             tgraphic.Clear(Color.Transparent)
             tgraphic.DrawImage(bitmap, New Rectangle(0, 0, w, h), 0, 0, w, h, GraphicsUnit.Pixel, attr)
         End Using
+        attr.Dispose()
 
         Return tempImage
     End Function
@@ -311,6 +313,10 @@ Public Class Drawing2D
                 indexer += 1
             Next
             graphics.TextRenderingHint = oldRenderingHint
+            b.Dispose()
+            p.Dispose()
+            path.Dispose()
+            strFormat.Dispose()
 
         End If
 
@@ -457,6 +463,7 @@ Public Class Drawing2D
         Dim areaEmpty As Boolean = area.Equals(RectangleF.Empty)
 
         If areaEmpty Then
+            If image IsNot Nothing Then image.Dispose()
             Return False
         End If
 
@@ -529,9 +536,9 @@ Public Class Drawing2D
                 ' forceScale True scales every image to fit with its aspect ratio kept, enlarging
                 ' small ones too.
                 Dim area As RectangleF = ScaleToFit(sourceImage, New RectangleF(0, 0, width, height), True)
-                ' An indexed source format makes Graphics.FromImage throw, and the Catch below
-                ' turns that into Nothing.
-                Dim destImage As New Bitmap(Convert.ToInt32(area.Width), Convert.ToInt32(area.Height), sourceImage.PixelFormat)
+                ' Graphics.FromImage throws for an indexed format (a GIF, say), so such a source
+                ' is drawn into a 32-bit ARGB bitmap.
+                Dim destImage As New Bitmap(Convert.ToInt32(area.Width), Convert.ToInt32(area.Height), If((sourceImage.PixelFormat And PixelFormat.Indexed) = PixelFormat.Indexed, PixelFormat.Format32bppArgb, sourceImage.PixelFormat))
 
                 Using gfx1 As Graphics = Graphics.FromImage(destImage)
                     ' Default leaves the Graphics defaults in place.
@@ -559,6 +566,7 @@ Public Class Drawing2D
                     Else
                         gfx1.DrawImage(sourceImage, 0, 0, area.Width, area.Height)
                     End If
+                    sourceImage.Dispose()
 
                     Return destImage
                 End Using
@@ -629,6 +637,8 @@ Public Class Drawing2D
             Case Else
                 Throw New ArgumentException("The drawMode parameter is not of a valid value.", "drawMode")
         End Select
+        '// The copy made for the opacity is no longer needed.
+        image.Dispose()
     End Sub ' DrawImage()
 #End Region ' Draw Modes
 #Region "ScaleToFit"

@@ -29,9 +29,9 @@ Friend Class File
         End If
         Try
             If deleteToRecycleBin Then
-                ' Only error dialogs are shown. A user cancel raises nothing, and any other
-                ' failure returns False.
-                My.Computer.FileSystem.DeleteFile(fileName, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin, FileIO.UICancelOption.DoNothing)
+                ' Only error dialogs are shown. A user cancel raises an exception, so it returns
+                ' False like any other failure.
+                My.Computer.FileSystem.DeleteFile(fileName, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin, FileIO.UICancelOption.ThrowException)
             Else
                 System.IO.File.Delete(fileName)
             End If
