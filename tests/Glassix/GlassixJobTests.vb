@@ -300,6 +300,14 @@ Namespace Glassix
                 m.trkForeground_Highlight_Properties_StartAlpha.Value = 120
                 Assert.Equal({120, 120, 120}, {h.StartAlpha, h.EndAlpha, m.trkForeground_Highlight_Properties_EndAlpha.Value})
 
+                ' Moved down 2 rows, the top half keeps its 9 rows; a taller bar gets a taller half; the style None draws none.
+                m.radForeground_Highlight_Direction_Top.PerformClick()
+                Assert.Equal(0, run.Layer(Of Gxl.ForegroundHighlightLayer).Bitmap.GetPixel(60, 11).A)
+                m.numProject_Settings_Height.Value = 40
+                Assert.NotEqual(0, run.Layer(Of Gxl.ForegroundHighlightLayer).Bitmap.GetPixel(60, 15).A)
+                h.Style = Gxl.ForegroundHighlightLayer.HighlightStyles.None
+                Assert.Equal(0, run.Layer(Of Gxl.ForegroundHighlightLayer).Bitmap.GetPixel(60, 5).A)
+
                 m.radForeground_Highlight_Styles_02.PerformClick()
                 Assert.Equal(Gxl.ForegroundHighlightLayer.HighlightStyles.HalfCurved, h.Style)
             End Using

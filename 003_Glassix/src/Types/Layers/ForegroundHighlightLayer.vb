@@ -18,8 +18,8 @@ Namespace Types.Layers
         <JsonProperty>
         Private _highlightSettings As ForegroundHighlightLayerSettings
         ''' <summary>
-        ''' Cached and reused by Draw. It is built on the first draw and replaced only when a
-        ''' settings setter calls RecreateHighlight.
+        ''' Cached and reused by Draw. It is built on the first draw and replaced when a settings
+        ''' setter or a change of the document's size calls RecreateHighlight.
         ''' </summary>
         Private gradientBrush As LinearGradientBrush
         Private gradientBrushRectangle As Rectangle
@@ -49,13 +49,18 @@ Namespace Types.Layers
         End Property
 
 
+        Public Overrides Sub LayerChanged(changeType As LayerChangedEvents)
+            MyBase.LayerChanged(changeType)
+            Me.RecreateHighlight()
+        End Sub
+
         Public Overrides Function DrawMode() As DrawModes
             Return DrawModes.Local
         End Function
 
         Public Overrides Sub Draw(ByVal e As DrawData)
             ' The brush is built lazily on the first draw. Once built, it is reused until a
-            ' settings setter rebuilds it.
+            ' settings setter or a size change rebuilds it.
             If (Object.ReferenceEquals(gradientBrush, Nothing)) Then
                 Me.RecreateHighlight()
             End If
@@ -70,7 +75,7 @@ Namespace Types.Layers
         ''' <summary>
         ''' Builds the highlight rectangle and brush from the settings. With no parent document
         ''' nothing changes. With display 800x600 and offset (10,20), the rectangles are: Top
-        ''' (10,20,810,320), Bottom (10,320,810,320), Left (10,20,410,600), Right (410,20,410,600).
+        ''' (10,20,800,300), Bottom (10,320,800,300), Left (10,20,400,600), Right (410,20,400,600).
         ''' </summary>
         Private Sub RecreateHighlight()
             Dim startColor As Color
@@ -80,37 +85,39 @@ Namespace Types.Layers
 
             If (Not Parent Is Nothing) Then
                 ' The alpha settings replace each colour's own alpha. Color.FromArgb throws unless
-                ' the alpha is 0 to 255, so StartAlpha and EndAlpha must stay in that range.
+                ' the alpha is 0 to 255, so the StartAlpha and EndAlpha setters keep to that range.
                 startColor = Color.FromArgb(_highlightSettings.StartAlpha, _highlightSettings.StartColor)
                 endColor = Color.FromArgb(_highlightSettings.EndAlpha, _highlightSettings.EndColor)
                 x = _highlightSettings.PositionOffset.X
                 y = _highlightSettings.PositionOffset.Y
 
-                ' Only the Half style builds a brush. For other styles the current brush and
-                ' rectangle are left as they are.
+                ' Only the Half style builds a brush, releasing the one it replaces. None drops the
+                ' brush; for other styles the current brush and rectangle are left as they are.
                 If (_highlightSettings.Style = ForegroundHighlightLayer.HighlightStyles.Half) Then
+                    If gradientBrush IsNot Nothing Then gradientBrush.Dispose()
+                    gradientBrush = Nothing
                     Select Case _highlightSettings.Direction
                         Case ForegroundHighlightLayer.HighlightDirection.Top
                             ' Integer division rounds odd sizes down, so a height of 601 gives
                             ' 300.
-                            gradientBrushRectangle = New Rectangle(x, y, Parent.ImageData.DisplayRectangle.Width + x, (Parent.ImageData.DisplayRectangle.Height \ 2) + y)
+                            gradientBrushRectangle = New Rectangle(x, y, Parent.ImageData.DisplayRectangle.Width, Parent.ImageData.DisplayRectangle.Height \ 2)
                             ' LinearGradientBrush rejects a rectangle with zero width or height,
                             ' so a display that is empty or one pixel high fails here.
                             gradientBrush = New LinearGradientBrush(gradientBrushRectangle, startColor, endColor, _highlightSettings.GradientDirection)
                             Exit Sub
 
                         Case ForegroundHighlightLayer.HighlightDirection.Bottom
-                            gradientBrushRectangle = New Rectangle(x, (Parent.ImageData.DisplayRectangle.Height \ 2) + y, Parent.ImageData.DisplayRectangle.Width + x, (Parent.ImageData.DisplayRectangle.Height \ 2) + y)
+                            gradientBrushRectangle = New Rectangle(x, (Parent.ImageData.DisplayRectangle.Height \ 2) + y, Parent.ImageData.DisplayRectangle.Width, Parent.ImageData.DisplayRectangle.Height \ 2)
                             gradientBrush = New LinearGradientBrush(gradientBrushRectangle, startColor, endColor, _highlightSettings.GradientDirection)
                             Exit Sub
 
                         Case ForegroundHighlightLayer.HighlightDirection.Left
-                            gradientBrushRectangle = New Rectangle(x, y, (Parent.ImageData.DisplayRectangle.Width \ 2) + x, Parent.ImageData.DisplayRectangle.Height)
+                            gradientBrushRectangle = New Rectangle(x, y, Parent.ImageData.DisplayRectangle.Width \ 2, Parent.ImageData.DisplayRectangle.Height)
                             gradientBrush = New LinearGradientBrush(gradientBrushRectangle, startColor, endColor, _highlightSettings.GradientDirection)
                             Exit Sub
 
                         Case ForegroundHighlightLayer.HighlightDirection.Right
-                            gradientBrushRectangle = New Rectangle((Parent.ImageData.DisplayRectangle.Width \ 2) + x, y, (Parent.ImageData.DisplayRectangle.Width \ 2) + x, Parent.ImageData.DisplayRectangle.Height)
+                            gradientBrushRectangle = New Rectangle((Parent.ImageData.DisplayRectangle.Width \ 2) + x, y, Parent.ImageData.DisplayRectangle.Width \ 2, Parent.ImageData.DisplayRectangle.Height)
                             gradientBrush = New LinearGradientBrush(gradientBrushRectangle, startColor, endColor, _highlightSettings.GradientDirection)
                             Exit Sub
                     End Select
@@ -118,6 +125,9 @@ Namespace Types.Layers
                 Else
 
                     Select Case _highlightSettings.Style
+                        Case ForegroundHighlightLayer.HighlightStyles.None
+                            If gradientBrush IsNot Nothing Then gradientBrush.Dispose()
+                            gradientBrush = Nothing
                     End Select
 
                 End If
@@ -247,7 +257,7 @@ Namespace Types.Layers
                     Return _startAlpha
                 End Get
                 Set(value As Integer)
-                    _startAlpha = value
+                    _startAlpha = Math.Max(0, Math.Min(255, value))
                     CType(Parent, ForegroundHighlightLayer).RecreateHighlight()
                     Me.OnPropertyChanged()
                 End Set
@@ -292,7 +302,7 @@ Namespace Types.Layers
                     Return _endAlpha
                 End Get
                 Set(value As Integer)
-                    _endAlpha = value
+                    _endAlpha = Math.Max(0, Math.Min(255, value))
                     CType(Parent, ForegroundHighlightLayer).RecreateHighlight()
                     Me.OnPropertyChanged()
                 End Set
