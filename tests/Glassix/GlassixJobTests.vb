@@ -364,7 +364,7 @@ Namespace Glassix
                 Assert.Contains(Enumerable.Range(40, 30).SelectMany(Function(x) Enumerable.Range(0, 19).Select(Function(y) run.Pixel(x, y))), AddressOf IsRed)
 
                 ' Opened again, the caret put after the text as a click there puts it: the formatter stays, with both swatches red, and a solid colour recolours the whole text.
-                Dim seen As Object() = Nothing, recoloured As Boolean() = Nothing
+                Dim seen As Object() = Nothing, recoloured As Boolean() = Nothing, kept As Integer
                 run.Expect(Sub(f)
                                Dim tf = DirectCast(f, Gx.Forms.TextFormatter)
                                tf.rtbText.SelectionStart = tf.rtbText.TextLength
@@ -372,6 +372,12 @@ Namespace Glassix
                                seen = {tf.Visible, tf.labGradient_Start.SwatchColor.ToArgb(), tf.labGradient_End.SwatchColor.ToArgb(), tf.rtbText.SelectionStart = tf.rtbText.TextLength}
                                GlassixRun.Pick(tf.labSolid_Colour, Color.Blue)
                                recoloured = {tf.rtbText.Rtf.Contains("\red0\green0\blue255"), tf.rtbText.Rtf.Contains("\red255\green0\blue0")}
+                               ' The last two letters selected, the end colour and then the start colour picked: the first letter keeps its blue.
+                               tf.rtbText.Select(1, 2)
+                               GlassixRun.Pick(tf.labGradient_End, Color.Lime)
+                               GlassixRun.Pick(tf.labGradient_Start, Color.Red)
+                               tf.rtbText.Select(0, 1)
+                               kept = tf.rtbText.SelectionColor.ToArgb()
                                tf.radMode_Outline.Checked = True
                                GlassixRun.Pick(tf.labGradient_Start, Color.Blue)
                                GlassixRun.Pick(tf.labGradient_End, Color.Lime)
@@ -380,6 +386,7 @@ Namespace Glassix
                 m.cmdText_Items_Properties_Basic_ColourEditor.PerformClick()
                 Assert.Equal({True, Color.Red.ToArgb(), Color.Red.ToArgb(), True}, seen)
                 Assert.Equal({True, False}, recoloured)
+                Assert.Equal(Color.Blue.ToArgb(), kept)
                 Assert.DoesNotContain("\red0\green0\blue255", item.TextRTF)
 
                 ' Three more trips, each a gradient and Use: the line feeds after the text do not pile up, and the last gradient (yellow to green) is applied.

@@ -100,8 +100,10 @@ Class TextFormatter
 
     ''' <summary>
     ''' A hover preview recolours the text directly but leaves the gradient swatches unchanged.
+    ''' The user's selection is kept for the next hover and the pick.
     ''' </summary>
     Private Sub labSolid_Colour_ColorHover(sender As Object, e As ColorPickerContainer.ColorHoverEventArgs) Handles labSolid_Colour.ColorHover
+        Dim selLen As Integer = rtbText.SelectionLength
         If rtbText.SelectionLength = 0 Then rtbText.Select(0, rtbText.TextLength)
 
         If radMode_Text.Checked Then
@@ -110,7 +112,7 @@ Class TextFormatter
             rtbText.SelectionBackColor = e.Color
         End If
 
-        rtbText.DeselectAll()
+        rtbText.SelectionLength = selLen
     End Sub
 
     Private Sub labGradient_Start_ColorSelected(sender As Object, e As ColorPickerContainer.ColorSelectedEventArgs) Handles labGradient_Start.ColorSelected
@@ -162,17 +164,20 @@ Class TextFormatter
 
     Private Sub labGradient_End_ColorSelected(sender As Object, e As ColorPickerContainer.ColorSelectedEventArgs) Handles labGradient_End.ColorSelected
         userFired = False
+        Dim selLen As Integer = rtbText.SelectionLength
         labGradient_End.SwatchColor = e.NewColor
         CreateGradient()
-        rtbText.DeselectAll()
+        ' CreateGradient puts the caret back at the selection's start; its length is restored.
+        rtbText.SelectionLength = selLen
         userFired = True
     End Sub
 
     Private Sub labGradient_End_ColorHover(sender As Object, e As ColorPickerContainer.ColorHoverEventArgs) Handles labGradient_End.ColorHover
         userFired = False
+        Dim selLen As Integer = rtbText.SelectionLength
         labGradient_End.SwatchColor = e.Color
         CreateGradient()
-        rtbText.DeselectAll()
+        rtbText.SelectionLength = selLen
         userFired = True
     End Sub
 
@@ -246,6 +251,9 @@ Class TextFormatter
                 rtbText.SelectionBackColor = bmpBitmap.GetPixel(icnt, 0)
             End If
         Next icnt
+        gbBrush.Dispose()
+        gfxGraphics.Dispose()
+        bmpBitmap.Dispose()
 
         'restore the users selection letters to their original location
         rtbText.SelectionStart = prevSelect
@@ -262,12 +270,12 @@ Class TextFormatter
 
         'get the start color of the selection
         rtbText.Select(Math.Min(selPos, rtbText.TextLength - 1), 1)
-        ' Only the text colour is sampled, whichever mode is selected.
-        Dim startCol As Color = rtbText.SelectionColor
+        ' The outline mode's colours are the characters' background colours.
+        Dim startCol As Color = If(radMode_Text.Checked, rtbText.SelectionColor, rtbText.SelectionBackColor)
 
         'get the end color in the selection
         rtbText.Select(Math.Min(Math.Max(selPos, selPos + selLen - 1), rtbText.TextLength - 1), 1)
-        Dim endCol As Color = rtbText.SelectionColor
+        Dim endCol As Color = If(radMode_Text.Checked, rtbText.SelectionColor, rtbText.SelectionBackColor)
 
         'restore the user selection - assume whether we set it or not.
         rtbText.Select(selPos, selLen)
