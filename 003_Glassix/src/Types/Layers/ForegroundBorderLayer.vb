@@ -70,8 +70,8 @@ Namespace Types.Layers
         End Sub
 
         ''' <summary>
-        ''' Each color setter also replaces its pen, so BorderPen1 and BorderPen2 always match the
-        ''' current colors. The pens are not serialized.
+        ''' Each color setter also replaces its pen, disposing the old one, so BorderPen1 and
+        ''' BorderPen2 always match the current colors. The pens are not serialized.
         ''' </summary>
         Public Class ForegroundBorderLayerSettings
             Inherits LayerSettings
@@ -110,6 +110,7 @@ Namespace Types.Layers
                 End Get
                 Set(v As Color)
                     _borderColor1 = v
+                    _borderPen1.Dispose()
                     _borderPen1 = New Pen(_borderColor1)
                     OnPropertyChanged(PropertyChangedTypes.Border)
                 End Set
@@ -126,6 +127,7 @@ Namespace Types.Layers
                 End Get
                 Set(v As Color)
                     _borderColor2 = v
+                    _borderPen2.Dispose()
                     _borderPen2 = New Pen(_borderColor2)
                     OnPropertyChanged(PropertyChangedTypes.Border)
                 End Set
