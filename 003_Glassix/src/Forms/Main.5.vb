@@ -344,6 +344,7 @@ Namespace Forms
       ' inserting at 1 gives A, C, B.
       changing.Parent.TextSettings.TextItems.Remove(changing)
       changing.Parent.TextSettings.TextItems.Insert(Result.NewIndex, changing)
+      Project.Document.Active.Draw()
     End Sub
 
     Private Sub cmdText_Items_List_MoveDown_Click(sender As Object, e As EventArgs) Handles cmdText_Items_List_MoveDown.Click
@@ -353,6 +354,7 @@ Namespace Forms
       Dim changing = Project.Text.ActiveItem
       changing.Parent.TextSettings.TextItems.Remove(changing)
       changing.Parent.TextSettings.TextItems.Insert(Result.NewIndex, changing)
+      Project.Document.Active.Draw()
     End Sub
 
 #End Region

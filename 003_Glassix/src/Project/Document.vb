@@ -107,7 +107,7 @@ Namespace Project
 
 						.lvwProject_Layers_List.EndUpdate()
 
-						If _active.Layers.Count > 0 Then .lvwProject_Layers_List.Items(0).Select(False)
+						If .lvwProject_Layers_List.Items.Count > 0 Then .lvwProject_Layers_List.Items(0).Select(False)
 
 						SetSection_ForegroundHighlight()
 

@@ -195,6 +195,7 @@ Namespace Types.Layers
 				End Get
 				Set(ByVal value As Boolean)
 					_isEnabled = value
+					If _listViewItem IsNot Nothing AndAlso _listViewItem.Checked <> _isEnabled Then _listViewItem.Checked = _isEnabled
 					If Parent IsNot Nothing Then Parent.OnLayerSettingPropertyChanged(Parent.TextSettings, LayerSettings.PropertyChangedTypes.Unknown)
 				End Set
 			End Property
