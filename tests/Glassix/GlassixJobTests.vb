@@ -195,8 +195,10 @@ Namespace Glassix
                 list.Items(5).Checked = True
 
                 list.Items(5).Select(False)
+                Dim drawn = run.Layer(Of Gxl.ForegroundBorderLayer).Bitmap
                 m.trkProject_Layers_Opacity.Value = 50
                 Assert.Equal(0.5F, frame.Opacity)
+                Assert.Throws(Of ArgumentException)(Function() drawn.Width)
                 Assert.InRange(CInt(run.Pixel(0, 11).G), 20, bare.G - 20)
 
                 m.cboProject_Layers_Quality.SelectedIndex = 2

@@ -201,12 +201,13 @@ Namespace Types.Layers
 
         ''' <summary>
         ''' Every call on a Local layer with a parent replaces the bitmap at the current document
-        ''' size. List cells refresh only if the item already exists.
+        ''' size and disposes the old one. List cells refresh only if the item already exists.
         ''' </summary>
         Public Overridable Sub LayerChanged(changeType As LayerChangedEvents)
 
             If DrawMode() = DrawModes.Local AndAlso Not Parent Is Nothing Then
 
+                _bitmap?.Dispose()
                 _bitmap = New Bitmap(_parent.Metadata.Size.Width, _parent.Metadata.Size.Height, PixelFormat.Format32bppPArgb)
 
                 If Not (_listViewItem Is Nothing) Then
