@@ -57,6 +57,25 @@ Namespace Glassix
         End Sub
 
         <Fact>
+        Public Sub AProjectHoldingAWatermarkLayerLoadsAndItsImageFollowsTheSize()
+            Using run As New GlassixRun()
+                run.Doc.Layers.Add(New Gxl.WatermarkLayer(run.Doc))
+                Dim file = Path.Combine(run.DataFolder, "marked.gdp")
+                Assert.True(run.Doc.Save(file))
+                Dim before = run.Doc
+                run.Main.dlgOpen.FileName = file
+                run.Expect(AddressOf GlassixRun.Accept)
+                run.Main.ctxMenu_LoadProject.PerformClick()
+                Assert.NotSame(before, run.Doc)
+                Dim field = GetType(Gxl.WatermarkLayer).GetField("watermarkImage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Dim image = DirectCast(field.GetValue(run.Layer(Of Gxl.WatermarkLayer)), Bitmap)
+                run.Main.numProject_Settings_Width.Value = 120
+                Assert.Throws(Of ArgumentException)(Function() image.Width)
+                Assert.Equal(122, DirectCast(field.GetValue(run.Layer(Of Gxl.WatermarkLayer)), Bitmap).Width)
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub ScanlineGroupAndNameComeFromTheFileNameUpToItsSecondUnderscore()
             Using run As New GlassixRun(Sub(r)
                                             Dim folder = r.App.Locations.Path.Custom("AppData-Data-Graphics-Scanlines")

@@ -56,14 +56,15 @@ Namespace Types.Layers
 			_settings = New WatermarkLayerSettings(Me)
 			_settings.Opacity = 0.4F
 
-			Call CreateWatermark()
+			' Without a document yet (a project loading), Draw builds the watermark later.
+			If Not Parent Is Nothing Then CreateWatermark()
 		End Sub
 
 		Public Overrides Sub LayerChanged(changeType As LayerChangedEvents)
 			MyBase.LayerChanged(changeType)
 
 			' Rebuilt on every layer change so the image follows Parent.Metadata.Size.
-			Call CreateWatermark()
+			If Not Parent Is Nothing Then CreateWatermark()
 		End Sub
 
 		Public Overrides Function DrawMode() As DrawModes
@@ -71,25 +72,29 @@ Namespace Types.Layers
 		End Function
 
 		Public Overrides Sub Draw(e As DrawData)
+			If watermarkImage Is Nothing Then CreateWatermark()
 			e.Graphics.DrawImage(watermarkImage, watermarkOffset, watermarkOffset, watermarkImage.Width, watermarkImage.Height)
 		End Sub
 
 		''' <summary>
-		''' Reads Parent.Metadata.Size, so Parent must be set before this runs.
+		''' Reads Parent.Metadata.Size, so Parent must be set before this runs. The previous image is
+		''' disposed.
 		''' </summary>
 		Private Sub CreateWatermark()
+			watermarkImage?.Dispose()
 			watermarkImage = New Bitmap(Parent.Metadata.Size.Width + Math.Abs(watermarkOffset), Parent.Metadata.Size.Height + Math.Abs(watermarkOffset), PixelFormat.Format32bppPArgb)
 
 			' The resource is drawn at its own size into an 80x14 tile, and anything larger is
 			' clipped. The pattern repeats every 80x14 px.
 			Dim watermarkDemo As New Bitmap(80, 14, PixelFormat.Format32bppPArgb)
 
-			Using g As Graphics = Graphics.FromImage(watermarkDemo)
-				g.DrawImage(My.Resources.watermark_demo, 0, 0, My.Resources.watermark_demo.Width, My.Resources.watermark_demo.Height)
+			Using g As Graphics = Graphics.FromImage(watermarkDemo), demo As Bitmap = My.Resources.watermark_demo
+				g.DrawImage(demo, 0, 0, demo.Width, demo.Height)
 			End Using
 			Using g As Graphics = Graphics.FromImage(watermarkImage)
 				Using b As New TextureBrush(watermarkDemo, Drawing2D.WrapMode.Tile)
 					g.FillRectangle(b, 0, 0, Parent.Metadata.Size.Width + Math.Abs(watermarkOffset), Parent.Metadata.Size.Height + Math.Abs(watermarkOffset))
+					watermarkDemo.Dispose()
 					' Returning inside Using still disposes the brush and the graphics.
 					Return
 				End Using
