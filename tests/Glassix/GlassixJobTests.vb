@@ -258,6 +258,12 @@ Namespace Glassix
                 m.cmdBackground_Backdrop_Advanced_List_Remove.PerformClick()
                 Assert.Equal(3, s.AdvancedGradients.Count)
                 Assert.False(IsRed(run.Pixel(280, 17)))
+
+                ' A project whose black first stop is disabled starts with the yellow-green one.
+                Dim dark = run.Pixel(2, 17)
+                s.AdvancedGradients(0).IsEnabled = False
+                run.Doc.Draw()
+                Assert.True(run.Pixel(2, 17).G > dark.G + 40, run.Pixel(2, 17).ToString())
             End Using
         End Sub
 

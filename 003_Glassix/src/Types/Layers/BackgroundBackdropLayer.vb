@@ -115,21 +115,20 @@ Namespace Types.Layers
         End Sub
 
         ''' <summary>
-        ''' The brush is built anew on every draw from the enabled stops. Stop order and positions
-        ''' come straight from the list.
+        ''' The brush is built anew on every draw from the enabled stops, sorted by position.
         ''' </summary>
         Private Sub DrawAdvanced(e As DrawData)
 
             ' This starts at -1 because VB array bounds are upper indexes. For example, 3 enabled
-            ' stops give icount 2 and arrays of length 3.
+            ' stops give icount 2 and, with a stop added at each end, arrays of length 5.
             Dim icount As Integer = -1
             For Each entry In backgroundSettings.AdvancedGradients
                 If entry.IsEnabled Then icount += 1
             Next
 
-            Dim colorlist As Color() = New Color(icount) {}
-            Dim positionlist As Single() = New Single(icount) {}
-            Dim current As Integer
+            Dim colorlist As Color() = New Color(icount + 2) {}
+            Dim positionlist As Single() = New Single(icount + 2) {}
+            Dim current As Integer = 1
             For Each entry In backgroundSettings.AdvancedGradients
                 If entry.IsEnabled Then
                     colorlist(current) = entry.Color
@@ -138,8 +137,14 @@ Namespace Types.Layers
                 End If
             Next
 
-            ' InterpolationColors needs one position per color, starting at 0 and ending at 1. The
-            ' disabled stops are left out of both arrays together, so the counts stay equal.
+            ' InterpolationColors needs at least two positions, one per color, starting at 0 and
+            ' ending at 1. The disabled stops are left out of both arrays together, so the counts
+            ' stay equal; the enabled ones are sorted by position, and the first and last colors
+            ' are repeated at 0 and 1. With no stop enabled both ends are transparent.
+            Array.Sort(positionlist, colorlist, 1, icount + 1)
+            colorlist(0) = colorlist(1)
+            colorlist(icount + 2) = colorlist(icount + 1)
+            positionlist(icount + 2) = 1
             Dim colors As New ColorBlend() With {
                .Colors = colorlist,
                .Positions = positionlist
