@@ -71,10 +71,14 @@ Namespace Types.Layers
                     ' becomes 0.65, whereas \ would truncate it to 0. Values of 100 or more draw
                     ' the bitmap as it is.
                     If image.Opacity < 100 Then
+                        Dim rotated As Bitmap = imageBmp
                         imageBmp = imageBmp.Opacity(image.Opacity / 100)
+                        If rotated IsNot image.Image Then rotated.Dispose()
                     End If
                     ' The bitmap is scaled into Width x Height at X,Y whatever its own size.
                     e.Graphics.DrawImage(imageBmp, image.X, image.Y, image.Width, image.Height)
+                    ' Only the copies made above are released; the item keeps its own image.
+                    If imageBmp IsNot image.Image Then imageBmp.Dispose()
                 End If
             Next
         End Sub
