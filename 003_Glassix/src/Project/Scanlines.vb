@@ -89,10 +89,13 @@ Namespace Project
               g.Clear(Color.Transparent)
               g.FillRectangle(tBrush, 0, 0, .ImageSize.Width, .ImageSize.Height)
             End Using
+            tBrush.Dispose()
             If Layers.GetBackgroundScanlineLayer IsNot Nothing Then
               ' Previews take the current background scanline layer's opacity, so they must be
               ' rebuilt whenever that opacity changes.
-              thumbnail = thumbnail.Opacity(Layers.GetBackgroundScanlineLayer.Settings.Opacity)
+              Using opaque As Bitmap = thumbnail
+                thumbnail = opaque.Opacity(Layers.GetBackgroundScanlineLayer.Settings.Opacity)
+              End Using
             End If
             .Images.Add(scanlineItem.GroupName, thumbnail)
           End If

@@ -266,7 +266,9 @@ Namespace Types
 						End If
 
 						If layer.Settings.GreyscaleEnabled Then
+							Dim coloured As Bitmap = source
 							source = source.ToGreyscale()
+							If coloured IsNot layer.Bitmap Then coloured.Dispose()
 						End If
 
 						If layer.Settings.BlurEnabled Then
@@ -274,6 +276,8 @@ Namespace Types
 						End If
 
 						gfx.DrawImage(source, 0, 0, ImageData.Bitmap.Width, ImageData.Bitmap.Height)
+						' The faded or grey copies made above are released; the layer keeps its bitmap.
+						If source IsNot layer.Bitmap Then source.Dispose()
 					End Using
 				End If
 
@@ -329,6 +333,7 @@ Namespace Types
 						rtf.Rtf = item.TextRTF
 						item.Text = rtf.Text.TrimEnd(ControlChars.Lf)
 					Next
+					rtf.Dispose()
 				End If
 
 				' Sends Unknown so listeners refresh the whole layer after setup.

@@ -115,7 +115,8 @@ Namespace Types.Layers
         End Sub
 
         ''' <summary>
-        ''' The brush is built anew on every draw from the enabled stops, sorted by position.
+        ''' The brush is built anew on every draw from the enabled stops, sorted by position, and
+        ''' disposed after the fill.
         ''' </summary>
         Private Sub DrawAdvanced(e As DrawData)
 
@@ -167,18 +168,21 @@ Namespace Types.Layers
              Parent.ImageData.DisplayRectangle.Top - 1,
              Parent.ImageData.DisplayRectangle.Width + 1,
              Parent.ImageData.DisplayRectangle.Height + 1))
+            gb.Dispose()
 
         End Sub
 
         Private Sub CreateWatermark()
 
-            ' This is a new bitmap on every call, sized to the document plus the offset.
+            ' This is a new bitmap on every call, sized to the document plus the offset. The
+            ' previous one is disposed.
+            watermarkImage?.Dispose()
             watermarkImage = New Bitmap(Parent.Metadata.Size.Width + Math.Abs(watermarkOffset), Parent.Metadata.Size.Height + Math.Abs(watermarkOffset), PixelFormat.Format32bppPArgb)
 
             ' The tile is 80×14. Any part of the resource beyond that size is cut off.
             Dim bmp As New Bitmap(80, 14, PixelFormat.Format32bppPArgb)
-            Using m As Graphics = Graphics.FromImage(bmp)
-                m.DrawImage(My.Resources.watermark_demo.Opacity(0.4!), 0, 0, My.Resources.watermark_demo.Width, My.Resources.watermark_demo.Height)
+            Using m As Graphics = Graphics.FromImage(bmp), demo As Bitmap = My.Resources.watermark_demo, faded As Bitmap = demo.Opacity(0.4!)
+                m.DrawImage(faded, 0, 0, demo.Width, demo.Height)
             End Using
 
             Using gr As Graphics = Graphics.FromImage(watermarkImage)
@@ -187,6 +191,7 @@ Namespace Types.Layers
                     gr.FillRectangle(watermarkbrush, 0, 0, Parent.Metadata.Size.Width + Math.Abs(watermarkOffset), Parent.Metadata.Size.Height + Math.Abs(watermarkOffset))
                 End Using
             End Using
+            bmp.Dispose()
 
         End Sub
 
@@ -348,11 +353,13 @@ Namespace Types.Layers
 
             ''' <summary>
             ''' The simple brush spans the display rectangle at the time of this call. A resize
-            ''' needs another call, which LayerChanged makes.
+            ''' needs another call, which LayerChanged makes. The old brush is disposed.
             ''' </summary>
             Friend Sub RecreateLinearGradientBrush()
-                If Not Parent.Parent Is Nothing Then _
+                If Not Parent.Parent Is Nothing Then
+                    _linearGradientBrush?.Dispose()
                     _linearGradientBrush = New LinearGradientBrush(Parent.Parent.ImageData.DisplayRectangle, _gradientStartColor, _gradientEndColor, _gradientDirection)
+                End If
             End Sub
 
 #End Region

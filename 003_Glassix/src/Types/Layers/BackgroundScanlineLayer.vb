@@ -192,6 +192,7 @@ Namespace Types.Layers
                     imageAttributes.SetWrapMode(WrapMode.Tile)
                     imageAttributes.SetColorMatrix(colorMatrix, ColorMatrixFlag.Default, ColorAdjustType.Bitmap)
                     _textureBrush = New TextureBrush(_activeScanline.Bitmap, New Rectangle(0, 0, _activeScanline.Bitmap.Width, _activeScanline.Bitmap.Height), imageAttributes)
+                    imageAttributes.Dispose()
                 End If
             End Sub
         End Class
