@@ -195,8 +195,10 @@ Namespace Glassix
                 list.Items(5).Checked = True
 
                 list.Items(5).Select(False)
+                Dim drawn = run.Layer(Of Gxl.ForegroundBorderLayer).Bitmap
                 m.trkProject_Layers_Opacity.Value = 50
                 Assert.Equal(0.5F, frame.Opacity)
+                Assert.Throws(Of ArgumentException)(Function() drawn.Width)
                 Assert.InRange(CInt(run.Pixel(0, 11).G), 20, bare.G - 20)
 
                 m.cboProject_Layers_Quality.SelectedIndex = 2
@@ -256,6 +258,12 @@ Namespace Glassix
                 m.cmdBackground_Backdrop_Advanced_List_Remove.PerformClick()
                 Assert.Equal(3, s.AdvancedGradients.Count)
                 Assert.False(IsRed(run.Pixel(280, 17)))
+
+                ' A project whose black first stop is disabled starts with the yellow-green one.
+                Dim dark = run.Pixel(2, 17)
+                s.AdvancedGradients(0).IsEnabled = False
+                run.Doc.Draw()
+                Assert.True(run.Pixel(2, 17).G > dark.G + 40, run.Pixel(2, 17).ToString())
             End Using
         End Sub
 

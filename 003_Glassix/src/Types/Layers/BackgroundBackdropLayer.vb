@@ -115,21 +115,21 @@ Namespace Types.Layers
         End Sub
 
         ''' <summary>
-        ''' The brush is built anew on every draw from the enabled stops. Stop order and positions
-        ''' come straight from the list.
+        ''' The brush is built anew on every draw from the enabled stops, sorted by position, and
+        ''' disposed after the fill.
         ''' </summary>
         Private Sub DrawAdvanced(e As DrawData)
 
             ' This starts at -1 because VB array bounds are upper indexes. For example, 3 enabled
-            ' stops give icount 2 and arrays of length 3.
+            ' stops give icount 2 and, with a stop added at each end, arrays of length 5.
             Dim icount As Integer = -1
             For Each entry In backgroundSettings.AdvancedGradients
                 If entry.IsEnabled Then icount += 1
             Next
 
-            Dim colorlist As Color() = New Color(icount) {}
-            Dim positionlist As Single() = New Single(icount) {}
-            Dim current As Integer
+            Dim colorlist As Color() = New Color(icount + 2) {}
+            Dim positionlist As Single() = New Single(icount + 2) {}
+            Dim current As Integer = 1
             For Each entry In backgroundSettings.AdvancedGradients
                 If entry.IsEnabled Then
                     colorlist(current) = entry.Color
@@ -138,8 +138,14 @@ Namespace Types.Layers
                 End If
             Next
 
-            ' InterpolationColors needs one position per color, starting at 0 and ending at 1. The
-            ' disabled stops are left out of both arrays together, so the counts stay equal.
+            ' InterpolationColors needs at least two positions, one per color, starting at 0 and
+            ' ending at 1. The disabled stops are left out of both arrays together, so the counts
+            ' stay equal; the enabled ones are sorted by position, and the first and last colors
+            ' are repeated at 0 and 1. With no stop enabled both ends are transparent.
+            Array.Sort(positionlist, colorlist, 1, icount + 1)
+            colorlist(0) = colorlist(1)
+            colorlist(icount + 2) = colorlist(icount + 1)
+            positionlist(icount + 2) = 1
             Dim colors As New ColorBlend() With {
                .Colors = colorlist,
                .Positions = positionlist
@@ -162,18 +168,21 @@ Namespace Types.Layers
              Parent.ImageData.DisplayRectangle.Top - 1,
              Parent.ImageData.DisplayRectangle.Width + 1,
              Parent.ImageData.DisplayRectangle.Height + 1))
+            gb.Dispose()
 
         End Sub
 
         Private Sub CreateWatermark()
 
-            ' This is a new bitmap on every call, sized to the document plus the offset.
+            ' This is a new bitmap on every call, sized to the document plus the offset. The
+            ' previous one is disposed.
+            watermarkImage?.Dispose()
             watermarkImage = New Bitmap(Parent.Metadata.Size.Width + Math.Abs(watermarkOffset), Parent.Metadata.Size.Height + Math.Abs(watermarkOffset), PixelFormat.Format32bppPArgb)
 
             ' The tile is 80×14. Any part of the resource beyond that size is cut off.
             Dim bmp As New Bitmap(80, 14, PixelFormat.Format32bppPArgb)
-            Using m As Graphics = Graphics.FromImage(bmp)
-                m.DrawImage(My.Resources.watermark_demo.Opacity(0.4!), 0, 0, My.Resources.watermark_demo.Width, My.Resources.watermark_demo.Height)
+            Using m As Graphics = Graphics.FromImage(bmp), demo As Bitmap = My.Resources.watermark_demo, faded As Bitmap = demo.Opacity(0.4!)
+                m.DrawImage(faded, 0, 0, demo.Width, demo.Height)
             End Using
 
             Using gr As Graphics = Graphics.FromImage(watermarkImage)
@@ -182,6 +191,7 @@ Namespace Types.Layers
                     gr.FillRectangle(watermarkbrush, 0, 0, Parent.Metadata.Size.Width + Math.Abs(watermarkOffset), Parent.Metadata.Size.Height + Math.Abs(watermarkOffset))
                 End Using
             End Using
+            bmp.Dispose()
 
         End Sub
 
@@ -343,11 +353,13 @@ Namespace Types.Layers
 
             ''' <summary>
             ''' The simple brush spans the display rectangle at the time of this call. A resize
-            ''' needs another call, which LayerChanged makes.
+            ''' needs another call, which LayerChanged makes. The old brush is disposed.
             ''' </summary>
             Friend Sub RecreateLinearGradientBrush()
-                If Not Parent.Parent Is Nothing Then _
+                If Not Parent.Parent Is Nothing Then
+                    _linearGradientBrush?.Dispose()
                     _linearGradientBrush = New LinearGradientBrush(Parent.Parent.ImageData.DisplayRectangle, _gradientStartColor, _gradientEndColor, _gradientDirection)
+                End If
             End Sub
 
 #End Region
