@@ -80,6 +80,11 @@ Namespace BBC
                 Assert.Equal(0.6, run.Main.Opacity, 2)
                 run.Main.colItem.Width = 180
                 Assert.Equal(180, run.Settings.Gui.ColumnWidth)
+                BbcCommon.Forms.MakeWindowTransparent(True)
+                BbcCommon.Forms.MakeWindowTransparent(False)
+                Assert.Equal(Color.Empty, run.Main.TransparencyKey)
+                Assert.Equal(run.Settings.Colours.ListBackColour, run.Main.lvwItems.BackColor)
+                Assert.NotNull(run.Main.lvwItems.BackgroundImage)
             End Using
         End Sub
 

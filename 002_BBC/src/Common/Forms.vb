@@ -70,9 +70,19 @@ Class Forms
 
     ''' <summary>
     ''' Every surface is painted in the same colour as TransparencyKey, which makes them
-    ''' see-through.
+    ''' see-through. With enable False the key is cleared and the surfaces take their colours
+    ''' and the list watermark from the settings again.
     ''' </summary>
     Friend Shared Sub MakeWindowTransparent(ByVal enable As Boolean)
+        If Not enable Then
+            Main.TransparencyKey = Color.Empty
+            Main.lvwItems.BackColor = Startup.AppSettings.Colours.ListBackColour
+            Main.lvwItems.BackgroundImage = If(Startup.AppSettings.Colours.ListBackColour <> SystemColors.Window, Nothing, My.Resources.ListviewWatermark)
+            Main.graBkg.BorderColor = SystemColors.ControlDark
+            Main.labSizerBottom.BackColor = Color.Empty
+            Settings.SetWindowHeader()
+            Exit Sub
+        End If
         Main.TransparencyKey = SystemColors.Control
         Main.lvwItems.BackColor = SystemColors.Control
         Main.lvwItems.BackgroundImage = Nothing
