@@ -66,6 +66,9 @@ Namespace BBC
                 BbcRun.Serve(BbcRun.WorldUrl, BbcRun.Rss("World four|0"))
                 BbcRun.Raise(run.Main.tmrRefreshFeed, "OnTick", EventArgs.Empty)
                 Assert.Equal({"World four"}, run.Titles())
+                BbcRun.Serve(BbcRun.WorldUrl, "<rss version=""2.0""><channel><title>BBC News</title><item><title>World five</title></item><item><description>Untitled</description></item></channel></rss>")
+                run.Press(Keys.F5)
+                Assert.Equal({"World five"}, run.Titles())
             End Using
         End Sub
 
