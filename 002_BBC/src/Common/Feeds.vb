@@ -154,6 +154,7 @@ Class Feeds
             Try
                 newFeed = SyndicationFeed.Load(reader)
             Catch ex As Exception
+                reader.Close()
                 .Items.Add("    ... could not download feed.", 3)
                 .Items.Add("    ... Error: " & ex.Message, 3)
                 .Items.Add("")

@@ -121,14 +121,18 @@ Namespace Common
             If Startup.AppSettings.Colours.WindowHeader.IsNotEmpty AndAlso Startup.AppSettings.Colours.WindowHeader.ExistsOnDisk Then
                 If preview Then
                     Try
+                        Dim previous As Image = Forms.Main.panelTop.BackgroundImage
                         Forms.Main.panelTop.BackgroundImage = Utility.Drawing.LoadImage(Startup.AppSettings.Colours.WindowHeader)
+                        If previous IsNot Nothing Then previous.Dispose()
                     Catch ex As Exception
                     End Try
 
                     Dim objImage As Image = Forms.Main.panelTop.BackgroundImage
                 Else
                     Try
+                        Dim previous As Image = Forms.Main.panelTop.BackgroundImage
                         Forms.Main.panelTop.BackgroundImage = Utility.Drawing.LoadImage(Startup.AppSettings.Colours.WindowHeader)
+                        If previous IsNot Nothing Then previous.Dispose()
                     Catch ex As Exception
                     End Try
 
