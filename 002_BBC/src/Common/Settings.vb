@@ -115,7 +115,8 @@ Namespace Common
 
         ''' <summary>
         ''' A preview loads the image but skips recolouring the feed combo. If the path is empty or
-        ''' missing, or loading fails, the previous header image stays.
+        ''' missing, the previous header image stays; otherwise it is disposed, and a file that fails
+        ''' to load leaves no header image.
         ''' </summary>
         Friend Shared Sub LoadWindowHeader(ByVal preview As Boolean)
             If Startup.AppSettings.Colours.WindowHeader.IsNotEmpty AndAlso Startup.AppSettings.Colours.WindowHeader.ExistsOnDisk Then
