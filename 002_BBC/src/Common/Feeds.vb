@@ -204,7 +204,7 @@ Class Feeds
                     ' how HighlightReadFeeds skips them.
                     item.Tag = newItem.Feed
                     If (Startup.AppSettings.Gui.ShowItemToolTips) Then
-                        tip = String.Format("Title: {0}{1}Description: {2}", newItem.Feed.Title.Text, vbNewLine, If(newItem.Feed.Summary Is Nothing, "", newItem.Feed.Summary.Text))
+                        tip = String.Format("Title: {0}{1}Description: {2}", newItem.Feed.Title.Text, vbNewLine, newItem.Feed.Summary?.Text)
                         item.ToolTipText = tip
                     End If
                     ' For the Fade and Highlight styles, MarkFeedAsRead later replaces this
@@ -342,7 +342,7 @@ Class Feeds
     End Sub
 
     Friend Shared Sub CopyToClipboard(ByVal feed As SyndicationItem)
-        If Not VellaZa.Suite.FileSystem.Clipboard.SetText(String.Format("Title: {0}{1}Description: {2}{3} Link: {4}{5}", feed.Title.Text, vbNewLine, If(feed.Summary Is Nothing, "", feed.Summary.Text), vbNewLine, If(feed.Links.Count = 0, "", feed.Links(0).Uri.ToString()), vbNewLine), TextDataFormat.Text, 4) Then
+        If Not VellaZa.Suite.FileSystem.Clipboard.SetText(String.Format("Title: {0}{1}Description: {2}{3} Link: {4}{5}", feed.Title.Text, vbNewLine, feed.Summary?.Text, vbNewLine, If(feed.Links.Count = 0, "", feed.Links(0).Uri.ToString()), vbNewLine), TextDataFormat.Text, 4) Then
             MessageBox.Show(String.Format("There was an error copying the article to the clipboard.{0}Please try again.", vbNewLine), "Copy to Clipboard", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If

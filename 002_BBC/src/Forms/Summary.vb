@@ -28,7 +28,7 @@ Partial Class Summary
         _feed = feed
         _listViewItem = listViewItem
         labTitle.Text = feed.Title.Text
-        labSummary.Text = If(feed.Summary Is Nothing, "", feed.Summary.Text)
+        labSummary.Text = feed.Summary?.Text
         Me.BringToFront()
     End Sub
 
