@@ -4,9 +4,6 @@ Option Explicit On
 
 Imports System.Security.Cryptography
 
-Imports VellaZa.Suite.Core.Extensions.Arrays
-Imports VellaZa.Suite.Core.Extensions.Streams
-
 Namespace Cryptography
 
 Partial Public Class Hashing
