@@ -33,7 +33,7 @@ Namespace Convert
             ' When Count is 0 this declares (0 To -1), which gives an empty array instead of an
             ' error.
             Dim stringArray(0 To arrayList.Count - 1) As String
-            Dim currentNumber As Integer = Nothing
+            Dim currentNumber As Integer
             ' With Option Strict, an element that is not a String throws InvalidCastException
             ' here.
             For Each line As String In arrayList
@@ -53,7 +53,7 @@ Namespace Convert
             ' An empty list gives an empty array. Each element is copied in order to the same
             ' index.
             Dim stringArray(0 To stringList.Count - 1) As String
-            Dim currentNumber As Integer = Nothing
+            Dim currentNumber As Integer
             For Each line As String In stringList
                 stringArray(currentNumber) = line
                 currentNumber += 1

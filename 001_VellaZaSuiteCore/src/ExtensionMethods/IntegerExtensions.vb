@@ -6,9 +6,9 @@ Namespace ExtensionMethods
     Public Module IntegerExtensions
 
         <System.Runtime.CompilerServices.Extension>
-        Public Function ToBoolean(ByVal aInteger As Integer) As Boolean
+        Public Function ToBoolean(ByVal value As Integer) As Boolean
             ' Any nonzero integer is True.
-            Return CBool(aInteger)
+            Return CBool(value)
         End Function
 
     End Module

@@ -201,17 +201,13 @@ Namespace SystemParameters
         ''' ordinal, without using the registry.
         ''' </summary>
         Public Shared Function GetDwm() As System.Drawing.Color
-            Dim a As Byte()
             Dim r As Byte()
             Dim g As Byte()
             Dim b As Byte()
-            Dim Col As System.Drawing.Color
 
             Dim DWM As New DWMCOLORIZATIONPARAMS()
             DwmGetColorizationParameters(DWM)
 
-            'First get the bytes 
-            a = BitConverter.GetBytes((255))
             ' BitConverter.GetBytes puts the lowest byte first on little-endian machines, so index
             ' 0 after each shift picks one channel. For 0xC42947AB this gives R 0x29, G 0x47 and B
             ' 0xAB. Alpha is always 255.
@@ -219,8 +215,7 @@ Namespace SystemParameters
             g = BitConverter.GetBytes(DWM.ColorizationColor >> 8)
             b = BitConverter.GetBytes(DWM.ColorizationColor)
 
-            Col = System.Drawing.Color.FromArgb(CInt(a(0)), CInt(r(0)), CInt(g(0)), CInt(b(0)))
-            Return Col
+            Return System.Drawing.Color.FromArgb(255, r(0), g(0), b(0))
         End Function
 
 

@@ -10,7 +10,7 @@ Namespace AppFramework.Settings
     ''' </summary>
     Public Class ListView
 
-        Private _ListView As System.Windows.Forms.ListView
+        Private _targetListView As System.Windows.Forms.ListView
 
         ''' <summary>
         ''' Keeps the live control out of JSON, XML and data-contract serialization, so only
@@ -19,10 +19,10 @@ Namespace AppFramework.Settings
         <JsonIgnore, XmlIgnore, IgnoreDataMember>
         Friend Property TargetListView As System.Windows.Forms.ListView
             Get
-                Return _ListView
+                Return _targetListView
             End Get
             Set(value As System.Windows.Forms.ListView)
-                _ListView = value
+                _targetListView = value
             End Set
         End Property
 
