@@ -56,16 +56,16 @@ Public Class Drawing2D
         If image Is Nothing Then
             Return Nothing
         End If
-        Dim img As New Bitmap(image.Width, image.Height)
+        Dim overlay As New Bitmap(image.Width, image.Height)
         ' Graphics.FromImage throws for images with an indexed pixel format.
-        Dim g1 As Graphics = Graphics.FromImage(image)
-        Dim g2 As Graphics = Graphics.FromImage(img)
+        Dim imageGraphics As Graphics = Graphics.FromImage(image)
+        Dim overlayGraphics As Graphics = Graphics.FromImage(overlay)
         ' Color.FromArgb throws unless alpha is between 0 and 255.
-        g2.Clear(Color.FromArgb(alpha, overlayColour))
-        g1.DrawImage(img, 0, 0)
-        g1.Dispose()
-        g2.Dispose()
-        img.Dispose()
+        overlayGraphics.Clear(Color.FromArgb(alpha, overlayColour))
+        imageGraphics.DrawImage(overlay, 0, 0)
+        imageGraphics.Dispose()
+        overlayGraphics.Dispose()
+        overlay.Dispose()
         Return image
     End Function
 #End Region ' Colours
@@ -91,7 +91,7 @@ Public Class Drawing2D
         green = colorIn.G + CInt((255 - colorIn.G) / 100.0 * percent)
         blue = colorIn.B + CInt((255 - colorIn.B) / 100.0 * percent)
 
-        Return Color.FromArgb(CInt(alpha), red, green, blue)
+        Return Color.FromArgb(alpha, red, green, blue)
     End Function
 #End Region ' Lighten Color
 #Region "Darken Color"
@@ -116,7 +116,7 @@ Public Class Drawing2D
         green = colorIn.G - CInt(colorIn.G / 100.0 * percent)
         blue = colorIn.B - CInt(colorIn.B / 100.0 * percent)
 
-        Return Color.FromArgb(CInt(alpha), red, green, blue)
+        Return Color.FromArgb(alpha, red, green, blue)
     End Function
 #End Region ' Darken Color
 #Region "Opacity"
@@ -162,7 +162,6 @@ Public Class Drawing2D
         Dim size As SizeF
         Dim strFormat As StringFormat = New StringFormat(StringFormat.GenericTypographic)
 
-        Dim startCursor As Point = New Point(0, 0)
         Dim TotalWidth As Integer = 0
 
         ' Widths are measured one character at a time to match how DrawStringOutlined advances x.
@@ -193,9 +192,7 @@ Public Class Drawing2D
 
         Dim size As SizeF
         Dim strFormat As New StringFormat(StringFormat.GenericTypographic)
-        Dim path As New GraphicsPath()
 
-        Dim startCursor As New Point(0, 0)
         Dim TotalHeight As Integer = 0
 
         For Each c As Char In text
@@ -222,9 +219,6 @@ Public Class Drawing2D
 
         Dim size As SizeF
         Dim strFormat As New StringFormat(StringFormat.GenericTypographic)
-        Dim path As New GraphicsPath()
-
-        Dim startCursor As New Point(0, 0)
 
         strFormat.FormatFlags = StringFormatFlags.MeasureTrailingSpaces
         strFormat.Alignment = StringAlignment.Center
@@ -255,8 +249,7 @@ Public Class Drawing2D
             Dim strFormat As StringFormat = New StringFormat(StringFormat.GenericTypographic)
             Dim path As GraphicsPath = New GraphicsPath()
 
-            Dim startCursor As Point = New Point(0, 0)
-            Dim cursor As Point = startCursor
+            Dim cursor As Point = New Point(0, 0)
             Dim oldRenderingHint As TextRenderingHint = graphics.TextRenderingHint
 
             Dim b As SolidBrush = New SolidBrush(Color.White)
@@ -299,7 +292,7 @@ Public Class Drawing2D
                 'Draw path to screen.
                 graphics.DrawPath(p, path)
                 'Draw normal string on top.
-                graphics.DrawString(CStr(c), font, b, CType(x - 1, Single), CType(y, Single))
+                graphics.DrawString(CStr(c), font, b, x - 1, y)
                 'reset path.
                 path.Reset()
 
@@ -338,7 +331,7 @@ Public Class Drawing2D
         Throw New ArgumentNullException("graphics", "graphics is null (Nothing in Visual Basic).")
 
         Dim path As GraphicsPath
-        Dim brush2 As PathGradientBrush
+        Dim bodyBrush As PathGradientBrush
         Dim centerColor As System.Drawing.Color
         Dim highlightBounds As RectangleF
         Dim brushHighlight As LinearGradientBrush
@@ -364,21 +357,21 @@ Public Class Drawing2D
         End If
 
         ' Draw main body.
-        brush2 = New PathGradientBrush(path)
+        bodyBrush = New PathGradientBrush(path)
             ' The gradient centre sits 33 units below the bottom edge, so the lighter colour rises
             ' from beneath the drop.
-            brush2.CenterPoint = New PointF(bounds.Left + (bounds.Width / 2), bounds.Bottom + 33 * zoomFactor.Height)
-            brush2.CenterColor = LightenColor(colorIn, 60)
-            brush2.SetSigmaBellShape(0.96F)
+            bodyBrush.CenterPoint = New PointF(bounds.Left + (bounds.Width / 2), bounds.Bottom + 33 * zoomFactor.Height)
+            bodyBrush.CenterColor = LightenColor(colorIn, 60)
+            bodyBrush.SetSigmaBellShape(0.96F)
         centerColor = colorIn
         ' Colours with brightness of 0.8 or more are darkened 16 percent before serving as the
         ' edge colour and as the highlight base.
         If centerColor.GetBrightness() >= 0.8 Then
             centerColor = DarkenColor(centerColor, 16)
         End If
-        brush2.SurroundColors = New Color() {centerColor}
-        graphics.FillEllipse(brush2, bounds)
-        brush2.Dispose()
+        bodyBrush.SurroundColors = New Color() {centerColor}
+        graphics.FillEllipse(bodyBrush, bounds)
+        bodyBrush.Dispose()
         path.Dispose()
 
         ' Draw highlight.
@@ -540,31 +533,29 @@ Public Class Drawing2D
                 ' is drawn into a 32-bit ARGB bitmap.
                 Dim destImage As New Bitmap(Convert.ToInt32(area.Width), Convert.ToInt32(area.Height), If((sourceImage.PixelFormat And PixelFormat.Indexed) = PixelFormat.Indexed, PixelFormat.Format32bppArgb, sourceImage.PixelFormat))
 
-                Using gfx1 As Graphics = Graphics.FromImage(destImage)
+                Using gfx As Graphics = Graphics.FromImage(destImage)
                     ' Default leaves the Graphics defaults in place.
                     Select Case quality
                         Case QualityModes.Performance
-                            gfx1.CompositingQuality = CompositingQuality.AssumeLinear
-                            gfx1.InterpolationMode = InterpolationMode.NearestNeighbor
-                            gfx1.SmoothingMode = SmoothingMode.None
-                            Exit Select
+                            gfx.CompositingQuality = CompositingQuality.AssumeLinear
+                            gfx.InterpolationMode = InterpolationMode.NearestNeighbor
+                            gfx.SmoothingMode = SmoothingMode.None
                         Case QualityModes.HighQuality
-                            gfx1.CompositingQuality = CompositingQuality.HighQuality
-                            gfx1.InterpolationMode = InterpolationMode.HighQualityBicubic
-                            gfx1.SmoothingMode = SmoothingMode.HighQuality
-                            Exit Select
+                            gfx.CompositingQuality = CompositingQuality.HighQuality
+                            gfx.InterpolationMode = InterpolationMode.HighQualityBicubic
+                            gfx.SmoothingMode = SmoothingMode.HighQuality
                     End Select
 
                     ' The default backColor of Nothing is Color.Empty, which leaves the background
                     ' transparent.
                     If Not (backColor.Equals(Color.Empty)) Then
-                        gfx1.Clear(backColor)
+                        gfx.Clear(backColor)
                     End If
 
                     If sourceImage.Width > width OrElse sourceImage.Height > height Then
-                        gfx1.DrawImage(sourceImage, -1, -1, area.Width + 1, area.Height + 1)
+                        gfx.DrawImage(sourceImage, -1, -1, area.Width + 1, area.Height + 1)
                     Else
-                        gfx1.DrawImage(sourceImage, 0, 0, area.Width, area.Height)
+                        gfx.DrawImage(sourceImage, 0, 0, area.Width, area.Height)
                     End If
                     sourceImage.Dispose()
 
@@ -574,8 +565,6 @@ Public Class Drawing2D
                 '// If no dimensions specified, return as-is.
                 Return sourceImage
             End If
-        Catch outOfMemoryEx As OutOfMemoryException
-            Return Nothing
         Catch ex As Exception
             Return Nothing
         End Try
@@ -596,23 +585,19 @@ Public Class Drawing2D
             Case DrawModes.Clamp
                 '// Draw top-left corner; ignore displayWidth and displayHeight.
                 gfx.DrawImage(image, x, y, image.Width, image.Height)
-                Exit Select
             Case DrawModes.TopRight
                 '// Draw top-right corner aligned with displayWidth.
                 gfx.DrawImage(image, displayWidth - image.Width, y, image.Width, image.Height)
-                Exit Select
             Case DrawModes.TileX
                 '// Tile along X-axis.
                 For dx As Integer = x To displayWidth Step Math.Max(1, image.Width - 1)
                     gfx.DrawImage(image, dx, y, image.Width, image.Height)
                 Next
-                Exit Select
             Case DrawModes.TileY
                 '// Tile along Y-axis.
                 For dy As Integer = y To displayHeight Step Math.Max(1, image.Height - 1)
                     gfx.DrawImage(image, x, dy, image.Width, image.Height)
                 Next
-                Exit Select
             Case DrawModes.TileXY
                 '// Tile along X- and Y-axis.
                 For dx As Integer = x To displayWidth Step Math.Max(1, image.Width - 1)
@@ -620,19 +605,15 @@ Public Class Drawing2D
                         gfx.DrawImage(image, dx, dy, image.Width, image.Height)
                     Next
                 Next
-                Exit Select
             Case DrawModes.StretchX
                 '// Stretch along X-axis.
                 gfx.DrawImage(image, x, y, displayWidth, image.Height)
-                Exit Select
             Case DrawModes.StretchY
                 '// Stretch along Y-axis.
                 gfx.DrawImage(image, x, y, image.Width, displayHeight)
-                Exit Select
             Case DrawModes.StretchXY
                 '// Stretch along both X- and Y-axis.
                 gfx.DrawImage(image, x, y, displayWidth, displayHeight)
-                Exit Select
             ' Reached for integer values that are not DrawModes members.
             Case Else
                 Throw New ArgumentException("The drawMode parameter is not of a valid value.", "drawMode")
