@@ -28,7 +28,7 @@ Partial Class Settings
         Me.chkGeneral_SkipSummary = New System.Windows.Forms.CheckBox()
         Me.pagInterface = New System.Windows.Forms.TabPage()
         Me.lnkInterface_ViewerProblem = New System.Windows.Forms.LinkLabel()
-        Me.chkInterface_ViewFeedUsing = New System.Windows.Forms.Label()
+        Me.labInterface_ViewFeedUsing = New System.Windows.Forms.Label()
         Me.cboInterface_ViewFeedUsing = New VellaZa.Suite.Controls.ComboBoxEx()
         Me.chkInterface_HideWindowHeader = New System.Windows.Forms.CheckBox()
         Me.chkInterface_DisableBBCSiteLink = New System.Windows.Forms.CheckBox()
@@ -188,7 +188,7 @@ Partial Class Settings
         'pagInterface
         '
         Me.pagInterface.Controls.Add(Me.lnkInterface_ViewerProblem)
-        Me.pagInterface.Controls.Add(Me.chkInterface_ViewFeedUsing)
+        Me.pagInterface.Controls.Add(Me.labInterface_ViewFeedUsing)
         Me.pagInterface.Controls.Add(Me.cboInterface_ViewFeedUsing)
         Me.pagInterface.Controls.Add(Me.chkInterface_HideWindowHeader)
         Me.pagInterface.Controls.Add(Me.chkInterface_DisableBBCSiteLink)
@@ -220,15 +220,15 @@ Partial Class Settings
         Me.lnkInterface_ViewerProblem.Text = "Problem with System?"
         Me.lnkInterface_ViewerProblem.Visible = False
         '
-        'chkInterface_ViewFeedUsing
+        'labInterface_ViewFeedUsing
         '
-        Me.chkInterface_ViewFeedUsing.AutoSize = True
-        Me.chkInterface_ViewFeedUsing.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.chkInterface_ViewFeedUsing.Location = New System.Drawing.Point(31, 261)
-        Me.chkInterface_ViewFeedUsing.Name = "chkInterface_ViewFeedUsing"
-        Me.chkInterface_ViewFeedUsing.Size = New System.Drawing.Size(143, 13)
-        Me.chkInterface_ViewFeedUsing.TabIndex = 11
-        Me.chkInterface_ViewFeedUsing.Text = "View news articles using"
+        Me.labInterface_ViewFeedUsing.AutoSize = True
+        Me.labInterface_ViewFeedUsing.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.labInterface_ViewFeedUsing.Location = New System.Drawing.Point(31, 261)
+        Me.labInterface_ViewFeedUsing.Name = "labInterface_ViewFeedUsing"
+        Me.labInterface_ViewFeedUsing.Size = New System.Drawing.Size(143, 13)
+        Me.labInterface_ViewFeedUsing.TabIndex = 11
+        Me.labInterface_ViewFeedUsing.Text = "View news articles using"
         '
         'cboInterface_ViewFeedUsing
         '
@@ -1313,7 +1313,7 @@ Partial Class Settings
     Friend WithEvents Label9 As System.Windows.Forms.Label
     Friend WithEvents graColours_SummaryStart As VellaZa.Suite.Controls.GradientPanel
     Friend WithEvents lnkAbout_BuildDate As System.Windows.Forms.LinkLabel
-    Friend WithEvents chkInterface_ViewFeedUsing As System.Windows.Forms.Label
+    Friend WithEvents labInterface_ViewFeedUsing As System.Windows.Forms.Label
     Friend WithEvents cboInterface_ViewFeedUsing As VellaZa.Suite.Controls.ComboBoxEx
     Friend WithEvents lnkInterface_ViewerProblem As System.Windows.Forms.LinkLabel
 End Class
