@@ -343,12 +343,12 @@ Partial Class Settings
         If dlgColor.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then graColours_RightGradient.MiddleColor = dlgColor.Color
     End Sub
 
-    Private Sub graColours_SummaryStart_Button2Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles graColours_SummaryStart.Click
+    Private Sub graColours_SummaryStart_Click(ByVal sender As Object, ByVal e As EventArgs) Handles graColours_SummaryStart.Click
         dlgColor.Color = graColours_SummaryStart.MiddleColor
         If dlgColor.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then graColours_SummaryStart.MiddleColor = dlgColor.Color
     End Sub
 
-    Private Sub graColours_SummaryEnd_Button2Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles graColours_SummaryEnd.Click
+    Private Sub graColours_SummaryEnd_Click(ByVal sender As Object, ByVal e As EventArgs) Handles graColours_SummaryEnd.Click
         dlgColor.Color = graColours_SummaryEnd.MiddleColor
         If dlgColor.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then graColours_SummaryEnd.MiddleColor = dlgColor.Color
     End Sub
