@@ -35,7 +35,7 @@ Namespace BBC
                                   Dim titles = m.lvwItems.Items.Cast(Of ListViewItem).Where(Function(i) i.Tag IsNot Nothing).Select(Function(i) i.Text)
                                   If shown Is Nothing AndAlso titles.Any() Then
                                       shown = {m.cboFeeds.Items.Count > BbcCommon.Feeds.Feed_Technology, m.cboFeeds.SelectedIndex, String.Join(",", titles), Global.BBC.Startup.Pique IsNot Nothing}
-                                      m.BeginInvoke(New Action(AddressOf m.ctxForms_HideWindowHeader.PerformClick))
+                                      m.BeginInvoke(New Action(AddressOf m.ctxForm_HideWindowHeader.PerformClick))
                                   End If
                                   closedHeight = m.Height
                                   Return Not m.panelTop.Visible
@@ -220,7 +220,7 @@ Namespace BBC
                 Dim height = run.Main.Height
                 Dim listHeight = run.Main.lvwItems.Height
                 run.Expect("Window Header", Sub(f) BbcRun.Click(f, "OK"))
-                run.Main.ctxForms_HideWindowHeader.PerformClick()
+                run.Main.ctxForm_HideWindowHeader.PerformClick()
                 Assert.True(BbcRun.WaitFor(Function() run.Settings.Notifications.ShownFirstTimeHeaderHidden))
                 Assert.False(run.Main.panelTop.Visible)
                 Assert.True(run.Settings.Gui.HideWindowHeader)
@@ -234,7 +234,7 @@ Namespace BBC
                 Assert.False(run.Settings.Gui.HideWindowHeader)
                 Assert.Equal(66, run.Main.lvwItems.Top)
                 Assert.Equal(height, run.Main.Height)
-                Assert.Equal("Hide Window Header", run.Main.ctxForms_HideWindowHeader.Text)
+                Assert.Equal("Hide Window Header", run.Main.ctxForm_HideWindowHeader.Text)
             End Using
         End Sub
 

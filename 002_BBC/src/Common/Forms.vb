@@ -111,7 +111,7 @@ Class Forms
 
 
             Main.ctxFeedItems_ShowWindowHeader.Text = "Show Window Header"
-            Main.ctxForms_HideWindowHeader.Text = "Show Window Header"
+            Main.ctxForm_HideWindowHeader.Text = "Show Window Header"
         Else
             Main.lvwItems.Anchor = AnchorStyles.Top
 
@@ -124,7 +124,7 @@ Class Forms
             Main.graBkg.EndColor = Startup.AppSettings.Colours.WindowRightGradient
 
             Main.ctxFeedItems_ShowWindowHeader.Text = "Hide Window Header"
-            Main.ctxForms_HideWindowHeader.Text = "Hide Window Header"
+            Main.ctxForm_HideWindowHeader.Text = "Hide Window Header"
         End If
 
         ' Visibility is flipped only after the layout branch, which chose its path from the old

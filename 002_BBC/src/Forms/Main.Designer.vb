@@ -30,7 +30,7 @@ Partial Class Main
         Me.ctxForm_WindowPosition_PinToDesktop = New System.Windows.Forms.ToolStripMenuItem()
         Me.ctxForm_WindowPosition_Separator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.ctxForm_WindowPosition_PreventDragging = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ctxForms_HideWindowHeader = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ctxForm_HideWindowHeader = New System.Windows.Forms.ToolStripMenuItem()
         Me.ctxForm_Separator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.ctxForm_Refresh = New System.Windows.Forms.ToolStripMenuItem()
         Me.ctxForm_Settings = New System.Windows.Forms.ToolStripMenuItem()
@@ -73,7 +73,7 @@ Partial Class Main
         '
         'ctxForm
         '
-        Me.ctxForm.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ctxForm_WindowPosition, Me.ctxForms_HideWindowHeader, Me.ctxForm_Separator1, Me.ctxForm_Refresh, Me.ctxForm_Settings})
+        Me.ctxForm.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ctxForm_WindowPosition, Me.ctxForm_HideWindowHeader, Me.ctxForm_Separator1, Me.ctxForm_Refresh, Me.ctxForm_Settings})
         Me.ctxForm.Name = "ctxForm"
         Me.ctxForm.Size = New System.Drawing.Size(181, 98)
         '
@@ -116,12 +116,12 @@ Partial Class Main
         Me.ctxForm_WindowPosition_PreventDragging.Size = New System.Drawing.Size(180, 22)
         Me.ctxForm_WindowPosition_PreventDragging.Text = "Prevent Dragging"
         '
-        'ctxForms_HideWindowHeader
+        'ctxForm_HideWindowHeader
         '
-        Me.ctxForms_HideWindowHeader.Image = My.Resources.Resources.window
-        Me.ctxForms_HideWindowHeader.Name = "ctxForms_HideWindowHeader"
-        Me.ctxForms_HideWindowHeader.Size = New System.Drawing.Size(180, 22)
-        Me.ctxForms_HideWindowHeader.Text = "Hide Window Header"
+        Me.ctxForm_HideWindowHeader.Image = My.Resources.Resources.window
+        Me.ctxForm_HideWindowHeader.Name = "ctxForm_HideWindowHeader"
+        Me.ctxForm_HideWindowHeader.Size = New System.Drawing.Size(180, 22)
+        Me.ctxForm_HideWindowHeader.Text = "Hide Window Header"
         '
         'ctxForm_Separator1
         '
@@ -326,7 +326,7 @@ Partial Class Main
     Friend WithEvents ctxForm_WindowPosition_PinToDesktop As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ctxForm_WindowPosition_Separator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ctxForm_WindowPosition_PreventDragging As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ctxForms_HideWindowHeader As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ctxForm_HideWindowHeader As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ctxForm_Separator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ctxForm_Refresh As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ctxForm_Settings As System.Windows.Forms.ToolStripMenuItem

@@ -160,7 +160,7 @@ Partial Class Main
         Next
     End Sub
 
-    Private Sub ctxFeedItems_ShowWindowHeader_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ctxFeedItems_ShowWindowHeader.Click, ctxForms_HideWindowHeader.Click
+    Private Sub ctxFeedItems_ShowWindowHeader_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ctxFeedItems_ShowWindowHeader.Click, ctxForm_HideWindowHeader.Click
         Common.Forms.ToggleWindowHeader()
     End Sub
 #End Region
