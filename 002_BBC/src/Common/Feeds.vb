@@ -195,7 +195,6 @@ Class Feeds
                     ' Exclusion is checked before highlighting, so an excluded item is dropped
                     ' even if it also matches a highlight keyword.
                     If (Filters.IsExcluded(newItem.Feed.Title.Text)) Then Continue For
-                    Dim tip As String = ""
                     Dim item As New ListViewItem(newItem.Feed.Title.Text)
                     ' Image pairs are kept in step with MarkFeedAsRead: 5 and 0 here for unread
                     ' video and other items, 6 and 1 once read.
@@ -204,8 +203,7 @@ Class Feeds
                     ' how HighlightReadFeeds skips them.
                     item.Tag = newItem.Feed
                     If (Startup.AppSettings.Gui.ShowItemToolTips) Then
-                        tip = String.Format("Title: {0}{1}Description: {2}", newItem.Feed.Title.Text, vbNewLine, newItem.Feed.Summary?.Text)
-                        item.ToolTipText = tip
+                        item.ToolTipText = String.Format("Title: {0}{1}Description: {2}", newItem.Feed.Title.Text, vbNewLine, newItem.Feed.Summary?.Text)
                     End If
                     ' For the Fade and Highlight styles, MarkFeedAsRead later replaces this
                     ' colour, so a read item loses the highlight.

@@ -127,8 +127,6 @@ Namespace Common
                         If previous IsNot Nothing Then previous.Dispose()
                     Catch ex As Exception
                     End Try
-
-                    Dim objImage As Image = Forms.Main.panelTop.BackgroundImage
                 Else
                     Try
                         Dim previous As Image = Forms.Main.panelTop.BackgroundImage
@@ -136,8 +134,6 @@ Namespace Common
                         If previous IsNot Nothing Then previous.Dispose()
                     Catch ex As Exception
                     End Try
-
-                    Dim objImage As Image = Forms.Main.panelTop.BackgroundImage
                 End If
             End If
 

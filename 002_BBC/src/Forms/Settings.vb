@@ -368,9 +368,7 @@ Partial Class Settings
 #End Region
 
     Private Sub lnkAbout_BuildDate_LinkClicked(ByVal sender As Object, ByVal e As LinkLabelLinkClickedEventArgs) Handles lnkAbout_BuildDate.LinkClicked
-        Dim debug As String = "NO"
-        Dim arch As String = "x86"
-        MessageBox.Show($"Built: {Startup.AppReleaseDate.ToReadableDate}{vbCrLf}Debug Build: {debug}{vbCrLf}CPU: {arch}{vbCrLf}Platform: Win32{vbCrLf}Optimisations: ON{vbCrLf}PGO Optimisations: " & If(Startup.App.Parameters.DoesNotContain("nopgo"), "ON", "OFF (see docs)"), "Build Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        MessageBox.Show($"Built: {Startup.AppReleaseDate.ToReadableDate}{vbCrLf}Debug Build: NO{vbCrLf}CPU: x86{vbCrLf}Platform: Win32{vbCrLf}Optimisations: ON{vbCrLf}PGO Optimisations: " & If(Startup.App.Parameters.DoesNotContain("nopgo"), "ON", "OFF (see docs)"), "Build Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
 #Region " Links "
