@@ -343,12 +343,12 @@ Partial Class Settings
         If dlgColor.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then graColours_RightGradient.MiddleColor = dlgColor.Color
     End Sub
 
-    Private Sub graColours_SummaryStart_Button2Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles graColours_SummaryStart.Click
+    Private Sub graColours_SummaryStart_Click(ByVal sender As Object, ByVal e As EventArgs) Handles graColours_SummaryStart.Click
         dlgColor.Color = graColours_SummaryStart.MiddleColor
         If dlgColor.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then graColours_SummaryStart.MiddleColor = dlgColor.Color
     End Sub
 
-    Private Sub graColours_SummaryEnd_Button2Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles graColours_SummaryEnd.Click
+    Private Sub graColours_SummaryEnd_Click(ByVal sender As Object, ByVal e As EventArgs) Handles graColours_SummaryEnd.Click
         dlgColor.Color = graColours_SummaryEnd.MiddleColor
         If dlgColor.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then graColours_SummaryEnd.MiddleColor = dlgColor.Color
     End Sub
@@ -368,9 +368,7 @@ Partial Class Settings
 #End Region
 
     Private Sub lnkAbout_BuildDate_LinkClicked(ByVal sender As Object, ByVal e As LinkLabelLinkClickedEventArgs) Handles lnkAbout_BuildDate.LinkClicked
-        Dim debug As String = "NO"
-        Dim arch As String = "x86"
-        MessageBox.Show($"Built: {Startup.AppReleaseDate.ToReadableDate}{vbCrLf}Debug Build: {debug}{vbCrLf}CPU: {arch}{vbCrLf}Platform: Win32{vbCrLf}Optimisations: ON{vbCrLf}PGO Optimisations: " & If(Startup.App.Parameters.DoesNotContain("nopgo"), "ON", "OFF (see docs)"), "Build Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        MessageBox.Show($"Built: {Startup.AppReleaseDate.ToReadableDate}{vbCrLf}Debug Build: NO{vbCrLf}CPU: x86{vbCrLf}Platform: Win32{vbCrLf}Optimisations: ON{vbCrLf}PGO Optimisations: " & If(Startup.App.Parameters.DoesNotContain("nopgo"), "ON", "OFF (see docs)"), "Build Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
 #Region " Links "
