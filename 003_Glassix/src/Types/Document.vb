@@ -138,18 +138,18 @@ Namespace Types
 		Public Shared Function Create() As Document
 			Dim document As New Document
 
-			Dim background1 As New BackgroundBackdropLayer(document)
-			Dim background2 As New BackgroundScanlineLayer(document)
-			Dim content As New ImageLayer(document)
-			Dim content2 As New TextLayer(document)
-			Dim foreground As New ForegroundHighlightLayer(document)
-			Dim foreground2 As New ForegroundBorderLayer(document)
-			document.Layers.Add(background1)
-			document.Layers.Add(background2)
-			document.Layers.Add(content)
-			document.Layers.Add(content2)
-			document.Layers.Add(foreground)
-			document.Layers.Add(foreground2)
+			Dim backdrop As New BackgroundBackdropLayer(document)
+			Dim scanlines As New BackgroundScanlineLayer(document)
+			Dim images As New ImageLayer(document)
+			Dim text As New TextLayer(document)
+			Dim highlight As New ForegroundHighlightLayer(document)
+			Dim border As New ForegroundBorderLayer(document)
+			document.Layers.Add(backdrop)
+			document.Layers.Add(scanlines)
+			document.Layers.Add(images)
+			document.Layers.Add(text)
+			document.Layers.Add(highlight)
+			document.Layers.Add(border)
 
 			SetupProperties(document)
 
