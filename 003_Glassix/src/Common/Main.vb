@@ -256,9 +256,9 @@ Namespace Common
 
             ' The bitmap matches the active document's pixel size and uses premultiplied 32-bit
             ' ARGB.
-            Dim target_Bitmap As New Bitmap(Project.Document.Active.ImageData.Bitmap.Width, Project.Document.Active.ImageData.Bitmap.Height, Imaging.PixelFormat.Format32bppPArgb)
+            Dim targetBitmap As New Bitmap(Project.Document.Active.ImageData.Bitmap.Width, Project.Document.Active.ImageData.Bitmap.Height, Imaging.PixelFormat.Format32bppPArgb)
             Dim drawInfo As DrawData
-            Using g As Graphics = Graphics.FromImage(target_Bitmap)
+            Using g As Graphics = Graphics.FromImage(targetBitmap)
 
                 ' A quality outside these three cases leaves the Graphics defaults in place.
                 Select Case settings.Quality
@@ -278,7 +278,7 @@ Namespace Common
 
                 ' The backdrop is drawn first and the highlight layer's parent on top of it.
                 ' Reversing the order would cover the highlight.
-                drawInfo = New DrawData(target_Bitmap, g, Project.Document.Active.ImageData.DisplayRectangle)
+                drawInfo = New DrawData(targetBitmap, g, Project.Document.Active.ImageData.DisplayRectangle)
                 Project.Layers.GetBackgroundBackdropLayer().Draw(drawInfo)
                 settings.Parent.Draw(drawInfo)
 
@@ -286,7 +286,7 @@ Namespace Common
                 ' affects them all. Only the Graphics is disposed here; the bitmap lives on as the
                 ' panels' image.
                 For Each panel In panels
-                    panel.Image = target_Bitmap
+                    panel.Image = targetBitmap
                 Next
 
             End Using

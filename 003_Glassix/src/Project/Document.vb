@@ -60,14 +60,14 @@ Namespace Project
 						.labBackground_Backdrop_Simple_GradientProperties_StartColour.SwatchColor = CType(Layers.GetBackgroundBackdropLayer.Settings, BackgroundBackdropLayerSettings).GradientStartColor
 						.labBackground_Backdrop_Simple_GradientProperties_EndColour.SwatchColor = CType(Layers.GetBackgroundBackdropLayer.Settings, BackgroundBackdropLayerSettings).GradientEndColor
 
-						Dim backdrop_settings = CType(Layers.GetBackgroundBackdropLayer().Settings, BackgroundBackdropLayerSettings)
+						Dim backdropSettings = CType(Layers.GetBackgroundBackdropLayer().Settings, BackgroundBackdropLayerSettings)
 
 						' BeginUpdate/EndUpdate wrap the clear and refill, so the list repaints
 						' once and not for every row.
 						.lvwBackground_Backdrop_Advanced_List.BeginUpdate()
 						.lvwBackground_Backdrop_Advanced_List.Items.Clear()
 
-						For Each advancedGradient As BackgroundBackdropLayerSettings.GradientEntry In backdrop_settings.AdvancedGradients
+						For Each advancedGradient As BackgroundBackdropLayerSettings.GradientEntry In backdropSettings.AdvancedGradients
 
 							' Tag holds the GradientEntry itself, so a selected row leads straight
 							' to the entry. The columns are position, colour name and an empty

@@ -58,9 +58,9 @@ Namespace Types.Layers
 
             ' If no scanline has this group name, ActiveScanline keeps its current value, and
             ' while that is Nothing Draw paints nothing.
-            Dim _scanline As Scanline = Project.Scanlines.GetScanlineByGroupName("Shadow Mask:Light")
-            If _scanline IsNot Nothing Then
-                ScanlineSettings.ActiveScanline = _scanline
+            Dim scanline As Scanline = Project.Scanlines.GetScanlineByGroupName("Shadow Mask:Light")
+            If scanline IsNot Nothing Then
+                ScanlineSettings.ActiveScanline = scanline
             End If
         End Sub
 
