@@ -270,11 +270,11 @@ Namespace Forms
       End If
     End Sub
 
-    Private Sub sepForeground_Border_Properties_StartColour_ColorSelected(sender As Object, e As ColorPickerContainer.ColorSelectedEventArgs) Handles labForeground_Border_Properties_StartColour.ColorSelected
+    Private Sub labForeground_Border_Properties_StartColour_ColorSelected(sender As Object, e As ColorPickerContainer.ColorSelectedEventArgs) Handles labForeground_Border_Properties_StartColour.ColorSelected
       Dim BorderLayer As ForegroundBorderLayer = Project.Layers.GetForegroundBorderLayer()
       CType(BorderLayer.Settings, ForegroundBorderLayer.ForegroundBorderLayerSettings).BorderColor1 = e.NewColor
     End Sub
-    Private Sub sepForeground_Border_Properties_EndColour_ColorSelected(sender As Object, e As ColorPickerContainer.ColorSelectedEventArgs) Handles labForeground_Border_Properties_EndColour.ColorSelected
+    Private Sub labForeground_Border_Properties_EndColour_ColorSelected(sender As Object, e As ColorPickerContainer.ColorSelectedEventArgs) Handles labForeground_Border_Properties_EndColour.ColorSelected
       Dim BorderLayer As ForegroundBorderLayer = Project.Layers.GetForegroundBorderLayer()
       CType(BorderLayer.Settings, ForegroundBorderLayer.ForegroundBorderLayerSettings).BorderColor2 = e.NewColor
     End Sub

@@ -130,7 +130,7 @@ Partial Public Class Main
     End Sub
 
 #Region "Menu Window Button Handlers"
-    Private Sub helpButton_Clicked(sender As Object, e As VellaZa.Suite.Metro.Forms.Controls.WindowButtons.Button.ClickedEventArgs) Handles documentationButton.Clicked
+    Private Sub documentationButton_Clicked(sender As Object, e As VellaZa.Suite.Metro.Forms.Controls.WindowButtons.Button.ClickedEventArgs) Handles documentationButton.Clicked
         VellaZa.Suite.FileSystem.Shell.LaunchBrowser(Startup.App.Locations.Web.Custom("Documentation"))
     End Sub
 #End Region
