@@ -66,13 +66,13 @@ Namespace Forms
     ''' </summary>
     Private Sub graForeground_Highlight_Direction_Click(sender As Object, e As EventArgs) Handles graForeground_Highlight_Direction_Top.Click, graForeground_Highlight_Direction_Right.Click, graForeground_Highlight_Direction_Left.Click, graForeground_Highlight_Direction_Bottom.Click
       If sender Is graForeground_Highlight_Direction_Top Then
-        CType(radForeground_Highlight_Direction_Top, RadioButton).PerformClick()
+        radForeground_Highlight_Direction_Top.PerformClick()
       ElseIf sender Is graForeground_Highlight_Direction_Bottom Then
-        CType(radForeground_Highlight_Direction_Bottom, RadioButton).PerformClick()
+        radForeground_Highlight_Direction_Bottom.PerformClick()
       ElseIf sender Is graForeground_Highlight_Direction_Left Then
-        CType(radForeground_Highlight_Direction_Left, RadioButton).PerformClick()
+        radForeground_Highlight_Direction_Left.PerformClick()
       ElseIf sender Is graForeground_Highlight_Direction_Right Then
-        CType(radForeground_Highlight_Direction_Right, RadioButton).PerformClick()
+        radForeground_Highlight_Direction_Right.PerformClick()
       Else
         Try
           Startup.App.Message(String.Format("Sorry, but the selected highlight direction is unknown. Control name: {0}", CType(sender, Control).Name), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, "\t\")
@@ -159,7 +159,7 @@ Namespace Forms
       End If
       ' Only the vertical part of the offset is set; X is always 0. Convert.ToInt32 on a Decimal
       ' rounds halves to even, so 2.5 gives 2 and 3.5 gives 4.
-      HighlightLayer.HighlightSettings.PositionOffset = New Point(Convert.ToInt32(0), Convert.ToInt32(numForeground_Highlight_Properties_Position.Value))
+      HighlightLayer.HighlightSettings.PositionOffset = New Point(0, Convert.ToInt32(numForeground_Highlight_Properties_Position.Value))
       Common.Gui.SetHighlightsWithinControls()
     End Sub
 
@@ -249,19 +249,19 @@ Namespace Forms
     ''' </summary>
     Private Sub graForeground_Border_Styles_Click(sender As Object, e As EventArgs) Handles graForeground_Border_Styles_None.Click, graForeground_Border_Styles_SingleSolid.Click, graForeground_Border_Styles_SingleDotted.Click, graForeground_Border_Styles_SingleDash.Click, graForeground_Border_Styles_DoubleSolid.Click, graForeground_Border_Styles_Single3D.Click
       If sender Is graForeground_Border_Styles_None Then
-        CType(radForeground_Border_Styles_None, RadioButton).PerformClick()
+        radForeground_Border_Styles_None.PerformClick()
       ElseIf sender Is graForeground_Border_Styles_SingleSolid Then
-        CType(radForeground_Border_Styles_SingleSolid, RadioButton).PerformClick()
+        radForeground_Border_Styles_SingleSolid.PerformClick()
       ElseIf sender Is graForeground_Border_Styles_SingleDotted Then
-        CType(radForeground_Border_Styles_SingleDotted, RadioButton).PerformClick()
+        radForeground_Border_Styles_SingleDotted.PerformClick()
       ElseIf sender Is graForeground_Border_Styles_SingleDash Then
-        CType(radForeground_Border_Styles_SingleDash, RadioButton).PerformClick()
+        radForeground_Border_Styles_SingleDash.PerformClick()
       ElseIf sender Is graForeground_Border_Styles_DoubleSolid Then
-        CType(radForeground_Border_Styles_DoubleSolid, RadioButton).PerformClick()
+        radForeground_Border_Styles_DoubleSolid.PerformClick()
       ElseIf sender Is graForeground_Border_Styles_Single3D Then
-        CType(radForeground_Border_Styles_Single3D, RadioButton).PerformClick()
+        radForeground_Border_Styles_Single3D.PerformClick()
       ElseIf sender Is graForeground_Border_Styles_None Then
-        CType(radForeground_Border_Styles_None, RadioButton).PerformClick()
+        radForeground_Border_Styles_None.PerformClick()
       Else
         Try
           Startup.App.Message(String.Format("Sorry, but the selected border style is unknown. Control name: {0}", CType(sender, Control).Name), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, "\t\")

@@ -252,7 +252,7 @@ Namespace Types.Layers
 					_listViewItem.SubItems.Add("").BackColor = Me.ColourText
 					_listViewItem.SubItems.Add("").BackColor = Me.ColourOutline
 
-					Call CType(listView, System.Windows.Forms.ListView).Items.Add(_listViewItem)
+					listView.Items.Add(_listViewItem)
 				Else
 
 					If _listViewItem.Text <> Me.Text Then _listViewItem.Text = Me.Text
