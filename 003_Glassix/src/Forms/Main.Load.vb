@@ -54,9 +54,7 @@ Partial Public Class Main
 
     Private Sub Main_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.Icon = My.Resources.appLogo32.GetAsIcon
-        Dim CpuString As String = "CPU: Any"
-        CpuString = "CPU: x86"
-        Me.labInformation_About_Cpu.Text = CpuString
+        Me.labInformation_About_Cpu.Text = "CPU: x86"
         Me.labInformation_About_ReleaseDate.Text = Startup.AppReleaseDate.ToReadableDate.RemoveRight(1)
         Me.labInformation_About_Version.Text = Application.ProductVersion.Substring(0, 4)
 
