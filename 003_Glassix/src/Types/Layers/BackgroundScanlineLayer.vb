@@ -134,7 +134,7 @@ Namespace Types.Layers
                     ' Both parts must be non-empty; for example, group "A" and name "B" give
                     ' "A:B", otherwise the result is "".
                     If _activeScanlineGroup.IsNotEmpty AndAlso _activeScanlineName.IsNotEmpty Then
-                        Return $"{_activeScanlineGroup}{":"c}{_activeScanlineName}"
+                        Return $"{_activeScanlineGroup}{Scanline.GROUP_NAME_SEPARATOR}{_activeScanlineName}"
                     End If
                     Return ""
                 End Get
