@@ -58,9 +58,9 @@ Namespace Types.Layers
 
             ' If no scanline has this group name, ActiveScanline keeps its current value, and
             ' while that is Nothing Draw paints nothing.
-            Dim _scanline As Scanline = Project.Scanlines.GetScanlineByGroupName("Shadow Mask:Light")
-            If _scanline IsNot Nothing Then
-                ScanlineSettings.ActiveScanline = _scanline
+            Dim scanline As Scanline = Project.Scanlines.GetScanlineByGroupName("Shadow Mask:Light")
+            If scanline IsNot Nothing Then
+                ScanlineSettings.ActiveScanline = scanline
             End If
         End Sub
 
@@ -134,7 +134,7 @@ Namespace Types.Layers
                     ' Both parts must be non-empty; for example, group "A" and name "B" give
                     ' "A:B", otherwise the result is "".
                     If _activeScanlineGroup.IsNotEmpty AndAlso _activeScanlineName.IsNotEmpty Then
-                        Return $"{_activeScanlineGroup}{":"c}{_activeScanlineName}"
+                        Return $"{_activeScanlineGroup}{Scanline.GROUP_NAME_SEPARATOR}{_activeScanlineName}"
                     End If
                     Return ""
                 End Get

@@ -54,9 +54,7 @@ Partial Public Class Main
 
     Private Sub Main_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.Icon = My.Resources.appLogo32.GetAsIcon
-        Dim CpuString As String = "CPU: Any"
-        CpuString = "CPU: x86"
-        Me.labInformation_About_Cpu.Text = CpuString
+        Me.labInformation_About_Cpu.Text = "CPU: x86"
         Me.labInformation_About_ReleaseDate.Text = Startup.AppReleaseDate.ToReadableDate.RemoveRight(1)
         Me.labInformation_About_Version.Text = Application.ProductVersion.Substring(0, 4)
 
@@ -130,7 +128,7 @@ Partial Public Class Main
     End Sub
 
 #Region "Menu Window Button Handlers"
-    Private Sub helpButton_Clicked(sender As Object, e As VellaZa.Suite.Metro.Forms.Controls.WindowButtons.Button.ClickedEventArgs) Handles documentationButton.Clicked
+    Private Sub documentationButton_Clicked(sender As Object, e As VellaZa.Suite.Metro.Forms.Controls.WindowButtons.Button.ClickedEventArgs) Handles documentationButton.Clicked
         VellaZa.Suite.FileSystem.Shell.LaunchBrowser(Startup.App.Locations.Web.Custom("Documentation"))
     End Sub
 #End Region
