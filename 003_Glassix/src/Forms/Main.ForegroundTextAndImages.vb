@@ -8,12 +8,7 @@ Imports VellaZa.Suite.Controls.Forms.Controls.PopupContainers
 Imports Glassix.Types.Layers
 Imports VellaZa.Suite.Metro.Forms
 Imports VellaZa.Suite.Media
-Imports VellaZa.Suite.Media.FreeImage
-Imports Glassix.Common.Controls.Custom
-Imports Glassix.Common.Controls.Extensions
 Imports VellaZa.Suite.FileSystem
-Imports VellaZa.Suite.FileSystem.FileSystem
-Imports VellaZa.Suite.FileSystem.Image
 Imports Glassix.Common
 Imports Glassix.Types
 Imports VellaZa.Suite.Controls.ExtensionMethods

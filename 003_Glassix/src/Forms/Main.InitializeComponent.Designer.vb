@@ -1,8 +1,6 @@
 Imports System.ComponentModel
 Imports VellaZa.Suite.Core
-Imports VellaZa.Suite.Core.Graphics
 Imports VellaZa.Suite.Media
-Imports VellaZa.Suite.Metro.Forms.Metro
 Imports FreeImageAPI
 
 Namespace Forms

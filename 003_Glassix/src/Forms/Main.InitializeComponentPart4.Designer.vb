@@ -1,4 +1,3 @@
-Imports VellaZa.Suite.Controls.Controls
 Imports VellaZa.Suite.Metro.Forms.Controls
 Imports VellaZa.Suite.Metro.Themes
 Imports VellaZa.Suite.Controls

@@ -1,4 +1,3 @@
-Imports Glassix.Forms.Controls
 Imports VellaZa.Update
 Imports Glassix.Types
 Imports VellaZa.Suite.Core

@@ -1,4 +1,3 @@
-Imports VellaZa.Suite.Controls.Operations
 Imports VellaZa.Suite.Core
 Imports VellaZa.Suite.Core.AppFramework
 Imports VellaZa.Suite.Core.ExtensionMethods

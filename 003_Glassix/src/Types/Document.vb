@@ -2,7 +2,6 @@ Imports System.ComponentModel
 Imports System.Drawing.Drawing2D
 Imports System.Drawing.Imaging
 Imports System.Windows.Forms
-Imports Glassix.Classes
 Imports Glassix.Types.DocumentClasses
 Imports Glassix.Types.Layers
 Imports Newtonsoft.Json

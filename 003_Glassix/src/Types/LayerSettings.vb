@@ -1,6 +1,5 @@
 Imports System.ComponentModel
 Imports System.Xml.Serialization
-Imports Glassix.Classes
 Imports Glassix.Types.Layers
 Imports Newtonsoft.Json
 Imports VellaZa.Suite.Core
