@@ -120,21 +120,12 @@ Namespace Common
         ''' </summary>
         Friend Shared Sub LoadWindowHeader(ByVal preview As Boolean)
             If Startup.AppSettings.Colours.WindowHeader.IsNotEmpty AndAlso Startup.AppSettings.Colours.WindowHeader.ExistsOnDisk Then
-                If preview Then
-                    Try
-                        Dim previous As Image = Forms.Main.panelTop.BackgroundImage
-                        Forms.Main.panelTop.BackgroundImage = Utility.Drawing.LoadImage(Startup.AppSettings.Colours.WindowHeader)
-                        If previous IsNot Nothing Then previous.Dispose()
-                    Catch ex As Exception
-                    End Try
-                Else
-                    Try
-                        Dim previous As Image = Forms.Main.panelTop.BackgroundImage
-                        Forms.Main.panelTop.BackgroundImage = Utility.Drawing.LoadImage(Startup.AppSettings.Colours.WindowHeader)
-                        If previous IsNot Nothing Then previous.Dispose()
-                    Catch ex As Exception
-                    End Try
-                End If
+                Try
+                    Dim previous As Image = Forms.Main.panelTop.BackgroundImage
+                    Forms.Main.panelTop.BackgroundImage = Utility.Drawing.LoadImage(Startup.AppSettings.Colours.WindowHeader)
+                    If previous IsNot Nothing Then previous.Dispose()
+                Catch ex As Exception
+                End Try
             End If
 
             If Not preview AndAlso Forms.Main.panelTop.BackgroundImage IsNot Nothing Then
